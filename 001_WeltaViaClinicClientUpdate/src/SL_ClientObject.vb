@@ -1,0 +1,3 @@
+Public Class SL_ClientObject
+
+End Class

@@ -1,0 +1,110 @@
+Imports System.Net.Sockets
+Imports System.IO
+
+Public Class SL_Networking
+
+    ''The following code snap is UI and SL shared 
+    Public Shared Function SendAndReturnMessageOnServer(ByVal sMessage As String) As String
+
+        Dim sResult As String = Nothing
+        Try
+            Dim iServerPort As Int32 = Int32.Parse(AutoUpdateVar.sServerListenPort)
+            Dim clientex As New TcpClient(AutoUpdateVar.sServerIP, iServerPort)
+            ' Client start 
+            Dim oBin As [Byte]() = System.Text.Encoding.ASCII.GetBytes(sMessage)
+
+            Dim stm As NetworkStream = clientex.GetStream()
+            stm.Write(oBin, 0, oBin.Length)
+            Dim responseData As String = String.Empty
+
+            ' Read the Tcp Server Response Bytes. 
+            Dim aReturn As New List(Of [Byte]())
+
+            Dim t As Int32 = 0
+            Do
+                oBin = New [Byte](1024) {}
+                t = stm.Read(oBin, 0, oBin.Length)
+                If t <> oBin.Length Then
+                    oBin = TrimByte(oBin, t)
+                End If
+                aReturn.Add(oBin)
+            Loop While stm.DataAvailable
+
+            responseData = System.Text.Encoding.ASCII.GetString(CombineByteListToByteArray(aReturn))
+            sResult = responseData.ToString
+            ' Close everything.
+            stm.Close()
+            clientex.Close()
+        Catch e As ArgumentNullException
+            Console.WriteLine("ArgumentNullException: {0}", e)
+        Catch e As SocketException
+            Console.WriteLine("SocketException: {0}", e)
+        End Try
+
+        Return sResult
+    End Function
+    Private Shared Function TrimByte(ByVal oByte() As Byte, ByVal iBytesize As Integer) As Byte()
+        Dim oReturn(iBytesize - 1) As Byte
+        Buffer.BlockCopy(oByte, 0, oReturn, 0, iBytesize)
+        Return oReturn
+    End Function
+    Private Shared Function CombineByteListToByteArray(ByVal oByteArrayList As List(Of Byte())) As Byte()
+        Dim lBytesize As Int64 = 0
+        For Each oByte As [Byte]() In oByteArrayList
+            lBytesize = lBytesize + oByte.Length
+        Next
+        Dim oReturnArr(lBytesize - 1) As Byte
+        Dim lPackNow As Long = 0
+        For Each oByte As [Byte]() In oByteArrayList
+            Buffer.BlockCopy(oByte, 0, oReturnArr, CInt(lPackNow), oByte.Length)
+            lPackNow = lPackNow + oByte.Length
+        Next
+        Return oReturnArr
+    End Function
+    ''The above is UI and SL shared 
+    Public Shared Sub GetUpdateFileFromServer(ByVal sServerFilePath As String, ByVal sClientFilePath As String, ByVal iSize As Integer)
+        Try
+            Dim client As New TcpClient(AutoUpdateVar.sServerIP, 5005)
+
+            ' Client start 
+
+            Dim Bin As [Byte]() = System.Text.Encoding.ASCII.GetBytes(sServerFilePath)
+
+            ' Get a client stream for reading and writing. 
+            Dim stm As NetworkStream = client.GetStream()
+
+            ' Send the message to the connected TcpServer.
+            stm.Write(Bin, 0, Bin.Length)
+
+            Dim aReturn As New List(Of [Byte]())
+            Dim t As Int32 = 0
+            Dim iTotalRead As Int32 = 0
+
+            Do
+                If stm.DataAvailable Then
+                    Bin = New [Byte](256) {}
+                    t = stm.Read(Bin, 0, Bin.Length)
+                    iTotalRead = iTotalRead + t
+                    If t <> Bin.Length Then
+                        Bin = TrimByte(Bin, t)
+                    End If
+                    aReturn.Add(Bin)
+                End If
+            Loop While iTotalRead < iSize
+            Dim oAllByte As Byte() = CombineByteListToByteArray(aReturn)
+            Dim newFile As New System.IO.FileStream(sClientFilePath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            newFile.Write(oAllByte, 0, oAllByte.Length)
+            newFile.Flush()
+            newFile.Close()
+            ' Close everything.
+            stm.Close()
+            client.Close()
+        Catch e As ArgumentNullException
+            Console.WriteLine("ArgumentNullException: {0}", e)
+
+        Catch e As SocketException
+            Console.WriteLine("SocketException: {0}", e)
+
+        End Try
+    End Sub
+End Class

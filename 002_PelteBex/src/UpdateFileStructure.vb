@@ -1,0 +1,2 @@
+Partial Class UpdateFileStructure
+End Class
