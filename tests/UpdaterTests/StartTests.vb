@@ -1,0 +1,26 @@
+Imports System.IO
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class StartTests
+    <Fact>
+    Public Sub ClientWithoutNetworkConfigReportsAndEnds()
+        Using oRun As New ProgramRun("001_WeltaViaClinicClientUpdate/src")
+            File.Delete(oRun.FilePath("Config\NetworkConfig.xml"))
+            oRun.Start("WelleRenClientUpdater.exe")
+            Assert.True(oRun.WaitForExit(), "the client did not end")
+            Assert.True(oRun.Screen.Seen("Cannot connect WelleRen server"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ServerUpdaterWithoutSystemupdateReportsConfig()
+        Using oRun As New ProgramRun("002_PelteBex/src")
+            File.Delete(oRun.FilePath("Systemupdate.xml"))
+            oRun.Start("PelteBex.exe")
+            Assert.True(oRun.Screen.WaitFor("Cannot read config file(" & oRun.Folder & "\Systemupdate.xml)"))
+            oRun.Screen.Click("Close")
+            Assert.True(oRun.WaitForExit(), "the window did not close")
+        End Using
+    End Sub
+End Class
