@@ -235,7 +235,7 @@ Public Class frmAutoUpdate
     End Function
 
     Private Function IsInsideApplicationPath(ByVal sPath As String) As Boolean
-        Dim sBase As String = System.IO.Path.GetFullPath(If(String.IsNullOrEmpty(sApplicationPath), "\", sApplicationPath)).TrimEnd("\"c) & "\"
+        Dim sBase As String = System.IO.Path.GetFullPath(If(String.IsNullOrEmpty(sApplicationPath), "\", sApplicationPath)).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
         Dim sFull As String = System.IO.Path.GetFullPath(sPath)
         Return sFull.StartsWith(sBase, StringComparison.OrdinalIgnoreCase)
     End Function
@@ -248,7 +248,7 @@ Public Class frmAutoUpdate
 
         For Each sFileName As String In oList
             oDR = oReturn.FilesInfo.NewRow
-            oDR.Item(oClientFileStructureFilesInfoDataTable.FullPathColumn.ColumnName) = sFileName.ToUpper
+            oDR.Item(oClientFileStructureFilesInfoDataTable.FullPathColumn.ColumnName) = sFileName
             oDR.Item(oClientFileStructureFilesInfoDataTable.RelativePathColumn.ColumnName) = sFileName.Substring(sApplicationPath.Length + 1).ToUpper
             Dim oFI As New System.IO.FileInfo(sFileName)
             oDR.Item(oClientFileStructureFilesInfoDataTable.SizeColumn.ColumnName) = oFI.Length
@@ -366,20 +366,20 @@ Public Class frmAutoUpdate
 
     Private Function GetAutoUpdateExcludedFolder(ByVal sInitialPath As String) As List(Of String)
         Dim oReturn As New List(Of String)
-        oReturn.Add((sInitialPath & "\" & "Config").ToUpper)
+        oReturn.Add(Path.Combine(sInitialPath, "Config").ToUpper)
         Return oReturn
     End Function
 
     Private Function GetAutoUpdateExcludedFiles(ByVal sInitialPath As String) As List(Of String)
         Dim oReturn As New List(Of String)
 
-        Dim sExcludedFileName As String = sInitialPath & "\WelleRenClientUpdater.exe"
+        Dim sExcludedFileName As String = Path.Combine(sInitialPath, "WelleRenClientUpdater.exe")
         oReturn.Add(sExcludedFileName.ToUpper)
 
-        sExcludedFileName = sInitialPath & "\WelleRenClientUpdater.pdb"
+        sExcludedFileName = Path.Combine(sInitialPath, "WelleRenClientUpdater.pdb")
         oReturn.Add(sExcludedFileName.ToUpper)
 
-        sExcludedFileName = sInitialPath & "\WelleRenClientUpdater.vshost.exe"
+        sExcludedFileName = Path.Combine(sInitialPath, "WelleRenClientUpdater.vshost.exe")
         oReturn.Add(sExcludedFileName.ToUpper)
 
         Return oReturn

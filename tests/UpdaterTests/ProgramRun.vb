@@ -1,5 +1,5 @@
 Imports System.IO
-Imports System.Threading
+Imports System.Security.Cryptography
 
 ''' <summary>
 ''' A program started as the README starts it: from a copy of its own output folder, under Mono with
@@ -19,8 +19,12 @@ Public NotInheritable Class ProgramRun
     ''' <summary>Copies the output folder of the part (e.g. "001_WeltaViaClinicClientUpdate/src") to a new folder.</summary>
     Public Sub New(ByVal sPart As String)
         Folder = NewFolder()
-        CopyFolder(Path.Combine(RepoRoot, sPart, "bin", sConfiguration, "net48"), Folder)
+        CopyFolder(OutputFolder(sPart), Folder)
     End Sub
+
+    Public Shared Function OutputFolder(ByVal sPart As String) As String
+        Return Path.Combine(RepoRoot, sPart, "bin", sConfiguration, "net48")
+    End Function
 
     Public Shared Function NewFolder() As String
         Dim sFolder As String = Path.Combine(Path.GetTempPath(), "updater-tests", Guid.NewGuid().ToString("N"))
@@ -37,10 +41,29 @@ Public NotInheritable Class ProgramRun
         Next
     End Sub
 
-    Public Shared Function StartMono(ByVal sFolder As String, ByVal sExe As String, Optional ByVal sArguments As String = "") As Process
-        Dim oInfo As New ProcessStartInfo("mono", """" & sExe & """ " & sArguments) With {.WorkingDirectory = sFolder, .UseShellExecute = False}
+    ''' <summary>Every file under the folder with a hash of its content, to tell whether anything changed.</summary>
+    Public Shared Function Snapshot(ByVal sFolder As String) As List(Of String)
+        Dim olsFiles As New List(Of String)
+        Using oMD5 As MD5 = MD5.Create()
+            For Each sFile As String In Directory.GetFiles(sFolder, "*", SearchOption.AllDirectories)
+                olsFiles.Add(sFile.Substring(sFolder.Length) & ":" & Convert.ToBase64String(oMD5.ComputeHash(File.ReadAllBytes(sFile))))
+            Next
+        End Using
+        olsFiles.Sort()
+        Return olsFiles
+    End Function
+
+    Public Shared Function StartMono(ByVal sFolder As String, ByVal sExe As String, Optional ByVal sArguments As String = "", Optional ByVal bReadOutput As Boolean = False) As Process
+        Dim oInfo As New ProcessStartInfo("mono", """" & sExe & """ " & sArguments) With {.WorkingDirectory = sFolder, .UseShellExecute = False, .RedirectStandardOutput = bReadOutput}
         oInfo.EnvironmentVariables("MONO_IOMAP") = "all"
         Return Process.Start(oInfo)
+    End Function
+
+    ''' <summary>Starts the clinic server stand-in on a server folder and waits until it serves.</summary>
+    Public Shared Function StartClinicServer(ByVal sServerFolder As String) As Process
+        Dim oServer As Process = StartMono(OutputFolder("stubs/ClinicServer"), "WeltaVia.ClinicServer.exe", """" & sServerFolder & """", True)
+        oServer.StandardOutput.ReadLine()
+        Return oServer
     End Function
 
     Public Sub Start(ByVal sExe As String, Optional ByVal sArguments As String = "")

@@ -29,6 +29,12 @@ Public NotInheritable Class XWatch
     End Function
     <DllImport("libX11.so.6")> Private Shared Function XFree(ByVal oData As IntPtr) As Integer
     End Function
+    <DllImport("libX11.so.6")> Private Shared Function XGetGeometry(ByVal oDisplay As IntPtr, ByVal oWindow As IntPtr, ByRef oRoot As IntPtr, ByRef iX As Integer, ByRef iY As Integer, ByRef iWidth As Integer, ByRef iHeight As Integer, ByRef iBorder As Integer, ByRef iDepth As Integer) As Integer
+    End Function
+    <DllImport("libX11.so.6")> Private Shared Function XGetImage(ByVal oDisplay As IntPtr, ByVal oWindow As IntPtr, ByVal iX As Integer, ByVal iY As Integer, ByVal iWidth As Integer, ByVal iHeight As Integer, ByVal lPlanes As IntPtr, ByVal iFormat As Integer) As IntPtr
+    End Function
+    <DllImport("libX11.so.6")> Private Shared Function XGetPixel(ByVal oImage As IntPtr, ByVal iX As Integer, ByVal iY As Integer) As IntPtr
+    End Function
     <DllImport("libX11.so.6")> Private Shared Function XSetErrorHandler(ByVal oHandler As XErrorHandler) As IntPtr
     End Function
 
@@ -139,6 +145,27 @@ Public NotInheritable Class XWatch
             oTool.WaitForExit()
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Whether the open progress bar named sText is filled to its right end, read from the screen:
+    ''' a pixel at its right end has the colour of the filled blocks (the highlight colour).
+    ''' </summary>
+    Public Function ProgressBarFull(ByVal sText As String) As Boolean
+        Dim oWindow As IntPtr = WindowNamed(sText)
+        Dim oScreen As IntPtr = XOpenDisplay(IntPtr.Zero)
+        Try
+            Dim oRoot As IntPtr
+            Dim iX, iY, iWidth, iHeight, iBorder, iDepth As Integer
+            XGetGeometry(oScreen, oWindow, oRoot, iX, iY, iWidth, iHeight, iBorder, iDepth)
+            Dim oImage As IntPtr = XGetImage(oScreen, oWindow, 0, 0, iWidth, iHeight, New IntPtr(-1), 2) ' ZPixmap
+            Dim lFilled As Long = Drawing.SystemColors.Highlight.ToArgb() And &HFFFFFF
+            Dim bFull As Boolean = XGetPixel(oImage, iWidth - 6, iHeight \ 2).ToInt64() = lFilled OrElse XGetPixel(oImage, iWidth - 8, iHeight \ 2).ToInt64() = lFilled
+            XFree(oImage)
+            Return bFull
+        Finally
+            XCloseDisplay(oScreen)
+        End Try
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         bStop = True
