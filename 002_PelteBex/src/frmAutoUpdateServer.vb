@@ -744,7 +744,7 @@ Public Class frmAutoUpdateServer
         Catch ex As Exception
 
         End Try
-        Return olsExcludeFiles
+        Return olsExcludeFiles.ConvertAll(Function(s) Path.Combine(sInitialPath, s.Substring(sInitialPath.Length + 1)).ToUpper)
     End Function
 
 
@@ -807,7 +807,7 @@ Public Class frmAutoUpdateServer
         olsExcludeFolder.Add((sInitialPath & "\AutoUpdatePath").ToUpper)
         olsExcludeFolder.Add((sInitialPath & "\ClientUpdatePath").ToUpper)
         olsExcludeFolder.Add((sInitialPath & "\Temp").ToUpper)
-        Return olsExcludeFolder
+        Return olsExcludeFolder.ConvertAll(Function(s) Path.Combine(sInitialPath, s.Substring(sInitialPath.Length + 1)).ToUpper)
     End Function
 
 

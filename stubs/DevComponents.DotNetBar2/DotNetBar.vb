@@ -93,9 +93,26 @@ Public Class PanelEx
         ResizeRedraw = True
     End Sub
 
+    ''' <summary>A scrolling panel grows its scroll area to hold every line and shows the newest.</summary>
     Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
         MyBase.OnTextChanged(e)
+        If AutoScroll AndAlso IsHandleCreated Then
+            Using oGraphics As Graphics = CreateGraphics()
+                Dim iHeight As Integer = CInt(Math.Ceiling(oGraphics.MeasureString(ToPlainText(Text), Font, ClientSize.Width).Height))
+                If iHeight > AutoScrollMinSize.Height Then AutoScrollMinSize = New Size(AutoScrollMinSize.Width, iHeight)
+            End Using
+            ShowNewest()
+        End If
         Invalidate()
+    End Sub
+
+    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+        MyBase.OnVisibleChanged(e)
+        If AutoScroll Then ShowNewest()
+    End Sub
+
+    Private Sub ShowNewest()
+        AutoScrollPosition = New Point(0, AutoScrollMinSize.Height)
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)

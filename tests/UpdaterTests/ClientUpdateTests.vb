@@ -5,7 +5,7 @@ Public Class ClientUpdateTests
     Implements IDisposable
 
     Private ReadOnly sServerFolder As String = ProgramRun.NewFolder()
-    Private ReadOnly oClient As New ProgramRun("001_WeltaViaClinicClientUpdate/src")
+    Private ReadOnly oClient As New ProgramRun(ProgramRun.CopyOfOutput("001_WeltaViaClinicClientUpdate/src"))
     Private oServer As Process
 
     Public Sub New()

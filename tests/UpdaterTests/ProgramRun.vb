@@ -16,10 +16,24 @@ Public NotInheritable Class ProgramRun
     Public ReadOnly Screen As New XWatch
     Private oProcess As Process
 
-    ''' <summary>Copies the output folder of the part (e.g. "001_WeltaViaClinicClientUpdate/src") to a new folder.</summary>
-    Public Sub New(ByVal sPart As String)
-        Folder = NewFolder()
-        CopyFolder(OutputFolder(sPart), Folder)
+    Public Sub New(ByVal sFolder As String)
+        Folder = sFolder
+    End Sub
+
+    ''' <summary>A copy of the output folder of the part (e.g. "001_WeltaViaClinicClientUpdate/src").</summary>
+    Public Shared Function CopyOfOutput(ByVal sPart As String) As String
+        Dim sFolder As String = NewFolder()
+        CopyFolder(OutputFolder(sPart), sFolder)
+        Return sFolder
+    End Function
+
+    ''' <summary>Runs a script of the repository (e.g. "samples/make-server.sh") with bash.</summary>
+    Public Shared Sub RunScript(ByVal sScript As String, ByVal ParamArray asArguments() As String)
+        Dim oInfo As New ProcessStartInfo("bash", """" & Path.Combine(RepoRoot, sScript) & """ """ & String.Join(""" """, asArguments) & """") With {.UseShellExecute = False}
+        Using oScript As Process = Process.Start(oInfo)
+            oScript.WaitForExit()
+            If oScript.ExitCode <> 0 Then Throw New InvalidOperationException(sScript & " failed")
+        End Using
     End Sub
 
     Public Shared Function OutputFolder(ByVal sPart As String) As String

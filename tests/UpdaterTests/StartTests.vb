@@ -5,7 +5,7 @@ Imports System.IO
 Public Class StartTests
     <Fact>
     Public Sub ClientWithoutNetworkConfigReportsAndEnds()
-        Using oRun As New ProgramRun("001_WeltaViaClinicClientUpdate/src")
+        Using oRun As New ProgramRun(ProgramRun.CopyOfOutput("001_WeltaViaClinicClientUpdate/src"))
             File.Delete(oRun.FilePath("Config\NetworkConfig.xml"))
             oRun.Start("WelleRenClientUpdater.exe")
             Assert.True(oRun.WaitForExit(), "the client did not end")
@@ -15,7 +15,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub ServerUpdaterWithoutSystemupdateReportsConfig()
-        Using oRun As New ProgramRun("002_PelteBex/src")
+        Using oRun As New ProgramRun(ProgramRun.CopyOfOutput("002_PelteBex/src"))
             File.Delete(oRun.FilePath("Systemupdate.xml"))
             oRun.Start("PelteBex.exe")
             Assert.True(oRun.Screen.WaitFor("Cannot read config file(" & oRun.Folder & "\Systemupdate.xml)"))
