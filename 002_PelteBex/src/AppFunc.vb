@@ -215,7 +215,8 @@ Public Class AppFunc
             oBuilder.Charset = "UNICODE_FSS"
             AppVar.sConnStr_Seed_Data = oBuilder.ToString
             ' After this runs, sDB_Path_Data holds the seed folder in place of the clinic database
-            ' folder set by InitAppVariable.
+            ' folder set by InitAppVariable, so the rollback of a failed upgrade restores the backups to
+            ' the Database folder they were taken from, not to sDB_Path_Data.
             AppVar.sDB_Path_Data = sDB_Path
         End With
     End Sub

@@ -122,7 +122,7 @@ Public Class frmAutoUpdateServer
                     Application.DoEvents()
                     Try
                         IO.File.Delete(AppVar.sApplicationPath & "\Database\CLINIC.DB")
-                        IO.File.Move(AppVar.sApplicationPath & "\Database\CLINIC_AutoUpdateBackup.DB", AppVar.sDB_Path_Data & "\CLINIC.DB")
+                        IO.File.Move(AppVar.sApplicationPath & "\Database\CLINIC_AutoUpdateBackup.DB", AppVar.sApplicationPath & "\Database\CLINIC.DB")
                     Catch ex As Exception
                         PostErrorMessage("Cannot restore database, please rename CLINIC_AutoUpdateBackup.DB to CLINIC.DB manually")
                         MsgBox("Cannot restore database, please rename CLINIC_AutoUpdateBackup.DB to CLINIC.DB manually", MsgBoxStyle.Information)
@@ -132,7 +132,7 @@ Public Class frmAutoUpdateServer
                     PostMessage("Rollback database FILE ......")
                     Try
                         IO.File.Delete(AppVar.sApplicationPath & "\Database\FILE.DB")
-                        IO.File.Move(AppVar.sApplicationPath & "\Database\FILE_AutoUpdateBackup.DB", AppVar.sDB_Path_Data & "\FILE.DB")
+                        IO.File.Move(AppVar.sApplicationPath & "\Database\FILE_AutoUpdateBackup.DB", AppVar.sApplicationPath & "\Database\FILE.DB")
                     Catch ex As Exception
                         PostErrorMessage("Cannot restore database, please rename FILE_AutoUpdateBackup.DB to FILE.DB manually")
                         MsgBox("Cannot restore database, please rename FILE_AutoUpdateBackup.DB to FILE.DB manually", MsgBoxStyle.Information)
@@ -284,7 +284,7 @@ Public Class frmAutoUpdateServer
             oSys.Version(0).Item(oSys.Version.FileDB_VersionColumn) = AppVar.sPatchCurrentVersion
             ProgressBar_Update(90)
             oSys.WriteXml(AppVar.sServerApplicationPath & "\sys.xml")
-            RunProcesses(AppVar.sServerApplicationPath & "\" & AppVar.sProcessName_ServerSetting)
+            RunProcesses(Path.Combine(AppVar.sServerApplicationPath, AppVar.sProcessName_ServerSetting))
             ProgressBar_Update(95)
             Try
                 File.Delete(AppVar.sServerApplicationPath & "\Database\CLINIC_AutoUpdateBackup.DB")
@@ -1045,7 +1045,7 @@ Public Class frmAutoUpdateServer
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         If Not AppVar.sServerApplicationPath = "" Then
-            RunProcesses(AppVar.sServerApplicationPath & "\" & AppVar.sProcessName_Server)
+            RunProcesses(Path.Combine(AppVar.sServerApplicationPath, AppVar.sProcessName_Server))
         End If
         Me.Close()
     End Sub

@@ -92,8 +92,16 @@ Public NotInheritable Class ProgramRun
         Return Path.Combine(Folder, sRelative.Replace("\"c, "/"c))
     End Function
 
+    ''' <summary>Ends the program, as closing it from outside would, and waits until it has ended.</summary>
+    Public Sub Kill()
+        If oProcess IsNot Nothing AndAlso Not oProcess.HasExited Then
+            oProcess.Kill()
+            oProcess.WaitForExit()
+        End If
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        If oProcess IsNot Nothing AndAlso Not oProcess.HasExited Then oProcess.Kill()
+        Kill()
         Screen.Dispose()
     End Sub
 End Class

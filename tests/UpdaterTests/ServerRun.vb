@@ -63,6 +63,14 @@ Public NotInheritable Class ServerRun
         Return olsRows
     End Function
 
+    ''' <summary>
+    ''' The server's files with a hash of their content, but for those an update run makes: the
+    ''' databases (checked by query), the downloaded patch, the seed, the backup and the log.
+    ''' </summary>
+    Public Function Files() As List(Of String)
+        Return ProgramRun.Snapshot(Folder).FindAll(Function(s) Not {"/Database/", "/Autoupdate/", "/Seed/", "/Backup/", "/Log/"}.Any(Function(f) s.StartsWith(f)))
+    End Function
+
     Public Function HasTable(ByVal sTable As String) As Boolean
         Return Query("SELECT 1 FROM RDB$RELATIONS WHERE RDB$RELATION_NAME = @p0", sTable).Count > 0
     End Function

@@ -49,16 +49,11 @@ Public Class ServerUpdateTests
         Using oServer As New ServerRun
             oServer.SetXml("sys.xml", "Server_Version", "1.1.0")
             oServer.MakePatch(ServerRun.FtpFolder)
-            Dim olsBefore As List(Of String) = ServerFiles(oServer)
+            Dim olsBefore As List(Of String) = oServer.Files()
             oServer.Start()
             Assert.True(oServer.Run.Screen.WaitFor("System is already up-to-date"))
-            Assert.Equal(olsBefore, ServerFiles(oServer))
+            Assert.Equal(olsBefore, oServer.Files())
             Assert.False(oServer.HasTable("T_PATCH_LOG"), "the database was upgraded")
         End Using
     End Sub
-
-    ''' <summary>The server's files but for the databases (checked by query) and the downloaded patch.</summary>
-    Private Shared Function ServerFiles(ByVal oServer As ServerRun) As List(Of String)
-        Return ProgramRun.Snapshot(oServer.Folder).FindAll(Function(s) Not s.StartsWith("/Database/") AndAlso Not s.StartsWith("/Autoupdate/"))
-    End Function
 End Class
