@@ -51,15 +51,6 @@ Public Class ServerFailureTests
     End Sub
 
     <Fact>
-    Public Sub MissingSysXmlIsReported()
-        Using oRun As New ProgramRun(ProgramRun.CopyOfOutput("002_PelteBex/src"))
-            File.Delete(oRun.FilePath("sys.xml"))
-            oRun.Start("PelteBex.exe")
-            Assert.True(oRun.Screen.WaitFor("Cannot read config file(" & oRun.Folder & "\sys.xml)"))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub MissingServerPathAsksForDefaultPath()
         Using oServer As New ServerRun
             oServer.SetXml("Systemupdate.xml", "Update_Mode", "local")

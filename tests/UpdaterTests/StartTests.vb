@@ -14,13 +14,15 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub ServerUpdaterWithoutSystemupdateReportsConfig()
-        Using oRun As New ProgramRun(ProgramRun.CopyOfOutput("002_PelteBex/src"))
-            File.Delete(oRun.FilePath("Systemupdate.xml"))
-            oRun.Start("PelteBex.exe")
-            Assert.True(oRun.Screen.WaitFor("Cannot read config file(" & oRun.Folder & "\Systemupdate.xml)"))
-            oRun.Screen.Click("Close")
-            Assert.True(oRun.WaitForExit(), "the window did not close")
-        End Using
+    Public Sub ServerUpdaterWithoutConfigFileReportsIt()
+        For Each sConfigFile As String In {"Systemupdate.xml", "sys.xml"}
+            Using oRun As New ProgramRun(ProgramRun.CopyOfOutput("002_PelteBex/src"))
+                File.Delete(oRun.FilePath(sConfigFile))
+                oRun.Start("PelteBex.exe")
+                Assert.True(oRun.Screen.WaitFor("Cannot read config file(" & oRun.Folder & "\" & sConfigFile & ")"))
+                oRun.Screen.Click("Close")
+                Assert.True(oRun.WaitForExit(), "the window did not close")
+            End Using
+        Next
     End Sub
 End Class
