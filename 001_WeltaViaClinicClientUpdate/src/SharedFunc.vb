@@ -105,7 +105,7 @@ Public Class SharedFunc
             End Try
         End If
         Dim hFile As New System.IO.FileStream(sTempFilePath, IO.FileMode.OpenOrCreate, IO.FileAccess.Write, IO.FileShare.ReadWrite)
-        hFile.Write(oFileBin, 0, oFileBin.Length - 1)
+        hFile.Write(oFileBin, 0, oFileBin.Length)
         hFile.Close()
         IO.File.SetAttributes(sTempFilePath, IO.FileAttributes.ReadOnly)
         oProcess.EnableRaisingEvents = True
@@ -128,7 +128,7 @@ Public Class SharedFunc
         dlSaveAsFile.FileName = sFileName
         If dlSaveAsFile.ShowDialog() = DialogResult.OK Then
             Dim oFLS As New System.IO.FileStream(dlSaveAsFile.FileName.Trim, IO.FileMode.Create)
-            oFLS.Write(oFileBin, 0, oFileBin.Length - 1)
+            oFLS.Write(oFileBin, 0, oFileBin.Length)
             oFLS.Close()
         End If
     End Sub

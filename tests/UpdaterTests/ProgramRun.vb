@@ -74,8 +74,8 @@ Public NotInheritable Class ProgramRun
     End Function
 
     ''' <summary>Starts the clinic server stand-in on a server folder and waits until it serves.</summary>
-    Public Shared Function StartClinicServer(ByVal sServerFolder As String) As Process
-        Dim oServer As Process = StartMono(OutputFolder("stubs/ClinicServer"), "WeltaVia.ClinicServer.exe", """" & sServerFolder & """", True)
+    Public Shared Function StartClinicServer(ByVal sServerFolder As String, Optional ByVal sListenPort As String = "") As Process
+        Dim oServer As Process = StartMono(OutputFolder("stubs/ClinicServer"), "WeltaVia.ClinicServer.exe", """" & sServerFolder & """ " & sListenPort, True)
         oServer.StandardOutput.ReadLine()
         Return oServer
     End Function
