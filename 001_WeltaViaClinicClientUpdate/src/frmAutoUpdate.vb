@@ -164,7 +164,7 @@ Public Class frmAutoUpdate
                     End If
                 Catch ex As Exception
                 End Try
-                System.IO.File.Copy(sSourceFile & "\" & oDR(oUpdateFileStructure.FilesInfo.RelativePathColumn), sBackupPath & "\" & oDR(oUpdateFileStructure.FilesInfo.RelativePathColumn).ToString.ToLower, True)
+                System.IO.File.Copy(oDR(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn), sBackupPath & "\" & oDR(oUpdateFileStructure.FilesInfo.RelativePathColumn), True)
 
             Next
 
@@ -207,7 +207,7 @@ Public Class frmAutoUpdate
                 PostMessage("Rollback files  ... ")
                 For Each oDR_Rollback As DataRow In oUpdateFileStructure.FilesInfo.Select(String.Format("{0}='MODIFY'", oUpdateFileStructure.FilesInfo.ActionColumn.ColumnName))
                     PostMessageDetail("Restore " & oDR_Rollback(oUpdateFileStructure.FilesInfo.RelativePathColumn))
-                    System.IO.File.Copy(sApplicationPath & "\Backup\" & oDR_Rollback(oUpdateFileStructure.FilesInfo.RelativePathColumn), sApplicationPath & "\" & oDR_Rollback(oUpdateFileStructure.FilesInfo.RelativePathColumn), True)
+                    System.IO.File.Copy(sApplicationPath & "\Backup\" & oDR_Rollback(oUpdateFileStructure.FilesInfo.RelativePathColumn), oDR_Rollback(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn), True)
                 Next
                 Exit Function
             End Try

@@ -23,6 +23,8 @@ Public Class ClientUpdateTests
     <Fact>
     Public Sub OutOfDateClientIsUpdated()
         Dim sOldConfig As String = File.ReadAllText(oClient.FilePath("WelleRenClientUpdater.exe.config"))
+        Directory.CreateDirectory(oClient.FilePath("Reports"))
+        File.WriteAllText(oClient.FilePath("Reports/Daily.rpt"), "old daily report")
         StartServer()
         oClient.Start("WelleRenClientUpdater.exe")
         Assert.True(oClient.Screen.WaitFor("Live update completed"))
@@ -30,10 +32,11 @@ Public Class ClientUpdateTests
         Assert.True(oClient.Screen.ProgressBarFull("ProgressBarX1"))
         Assert.True(oClient.WaitForExit(), "the window did not close by itself")
 
-        Assert.Equal(sOldConfig, File.ReadAllText(oClient.FilePath("Backup/wellerenclientupdater.exe.config")))
+        Assert.Equal(sOldConfig, File.ReadAllText(oClient.FilePath("Backup/WELLERENCLIENTUPDATER.EXE.CONFIG")))
+        Assert.Equal("old daily report", File.ReadAllText(oClient.FilePath("Backup/REPORTS/DAILY.RPT")))
         Assert.Equal(File.ReadAllText(Path.Combine(sServerFolder, "ClientUpdatePath/WelleRenClientUpdater.exe.config")), File.ReadAllText(oClient.FilePath("WelleRenClientUpdater.exe.config")))
         Assert.Equal(File.ReadAllText(Path.Combine(sServerFolder, "ClientUpdatePath/Help.txt")), File.ReadAllText(oClient.FilePath("HELP.TXT")))
-        Assert.Equal(File.ReadAllText(Path.Combine(sServerFolder, "ClientUpdatePath/Reports/Daily.rpt")), File.ReadAllText(oClient.FilePath("REPORTS/DAILY.RPT")))
+        Assert.Equal(File.ReadAllText(Path.Combine(sServerFolder, "ClientUpdatePath/Reports/Daily.rpt")), File.ReadAllText(oClient.FilePath("Reports/Daily.rpt")))
         Assert.Contains("<ClientVersion>1.1.0</ClientVersion>", File.ReadAllText(oClient.FilePath("ClientSys.xml")))
     End Sub
 
