@@ -87,19 +87,20 @@ Public Class PanelEx
     Public Property CanvasColor As Color
     Public Property ColorSchemeStyle As eDotNetBarStyle
     Public ReadOnly Property Style As New ItemStyle
+    Private iTextHeight As Integer
 
     Public Sub New()
         DoubleBuffered = True
         ResizeRedraw = True
     End Sub
 
-    ''' <summary>A scrolling panel grows its scroll area to hold every line and shows the newest.</summary>
+    ''' <summary>A scrolling panel grows its scroll area to hold every line.</summary>
     Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
         MyBase.OnTextChanged(e)
         If AutoScroll AndAlso IsHandleCreated Then
             Using oGraphics As Graphics = CreateGraphics()
-                Dim iHeight As Integer = CInt(Math.Ceiling(oGraphics.MeasureString(ToPlainText(Text), Font, ClientSize.Width).Height))
-                If iHeight > AutoScrollMinSize.Height Then AutoScrollMinSize = New Size(AutoScrollMinSize.Width, iHeight)
+                iTextHeight = CInt(Math.Ceiling(oGraphics.MeasureString(ToPlainText(Text), Font, ClientSize.Width).Height))
+                If iTextHeight > AutoScrollMinSize.Height Then AutoScrollMinSize = New Size(AutoScrollMinSize.Width, iTextHeight)
             End Using
             ShowNewest()
         End If
@@ -111,8 +112,9 @@ Public Class PanelEx
         If AutoScroll Then ShowNewest()
     End Sub
 
+    ''' <summary>Scrolls so that the newest line is the last in view, or to the top while the text fits.</summary>
     Private Sub ShowNewest()
-        AutoScrollPosition = New Point(0, AutoScrollMinSize.Height)
+        AutoScrollPosition = New Point(0, Math.Max(0, iTextHeight - ClientSize.Height))
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
