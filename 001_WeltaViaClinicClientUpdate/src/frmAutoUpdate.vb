@@ -155,7 +155,6 @@ Public Class frmAutoUpdate
                 System.IO.Directory.CreateDirectory(sBackupPath)
             End If
             Dim sTargetFile As String = ""
-            Dim sSourceFile As String = sApplicationPath
             For Each oDR As DataRow In oUpdateFileStructure.FilesInfo.Select(String.Format("{0}='MODIFY'", oUpdateFileStructure.FilesInfo.ActionColumn.ColumnName))
                 Try
                     If (Not System.IO.Directory.Exists(System.IO.Path.GetDirectoryName(sBackupPath & "\" & oDR(oUpdateFileStructure.FilesInfo.RelativePathColumn)))) Then
