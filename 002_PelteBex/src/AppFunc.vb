@@ -225,7 +225,7 @@ Public Class AppFunc
     ' ######################## Debug Section#####################################
     ' ###########################################################################
     Public Shared Sub PostDebugMsg(ByVal sDebugCode As String, ByVal sMsg As String, sStackTrace As String, ByVal bIsShowMessageBox As Boolean)
-        Dim oLock As New Object
+        Static oLock As New Object
         ' The Log folder is created before logging so the StreamWriter below can open its file.
         Dim sLogPath As String = String.Format("{0}\Log", AppVar.sServerApplicationPath)
         If Directory.Exists(sLogPath) = False Then
@@ -240,11 +240,12 @@ Public Class AppFunc
                 Console.WriteLine(String.Format("{0}_{1}_{2}", sDebugCode, sMsg, sStackTrace))
                 ' Opens in append mode with UTF-8, so entries build up across runs in
                 ' Log\AutoUpdateError.txt.
-                Dim oFilewriter As New StreamWriter(String.Format("{0}\AutoUpdateError.txt", sLogPath), True, System.Text.Encoding.UTF8)
-                ' Each entry is written as "time: code_message_stacktrace".
-                oFilewriter.WriteLine(String.Format("{0}: {1}_{2}_{3}", Date.Now, sDebugCode, sMsg, sStackTrace))
-                oFilewriter.Flush()
-                oFilewriter.Close()
+                Using oFilewriter As New StreamWriter(String.Format("{0}\AutoUpdateError.txt", sLogPath), True, System.Text.Encoding.UTF8)
+                    ' Each entry is written as "time: code_message_stacktrace".
+                    oFilewriter.WriteLine(String.Format("{0}: {1}_{2}_{3}", Date.Now, sDebugCode, sMsg, sStackTrace))
+                    oFilewriter.Flush()
+                    oFilewriter.Close()
+                End Using
             Catch ex As Exception
                 ' A failure to write the log is reported only on the console and never raised to
                 ' the caller.

@@ -37,10 +37,11 @@ Public Class AppVar
     Public Shared sDB_Path_Data As String              ' Database path on the server (eg. C:\Application\Server
     Public Shared sDB_Path_File As String
     ''' <summary>
-    ''' These credentials are used by all four connection strings.
+    ''' These credentials are used by all four connection strings. The password is the setting
+    ''' SysDBConnUserPW of PelteBex.exe.config (App.config).
     ''' </summary>
     Friend Shared sSysDBConnUserID As String = "SYSDBA"
-    Friend Shared sSysDBConnUserPW As String = "<db-password>"
+    Friend Shared sSysDBConnUserPW As String = ConfigurationManager.AppSettings("SysDBConnUserPW")
     Public Shared sClinicCode As String = "KA"
     Public Shared sPatchInfoLocalFileName As String = ""
     Public Shared sPatchInfoRemoteFileName As String = "patchinfo.xml"
@@ -48,8 +49,8 @@ Public Class AppVar
     Public Shared sPatchRemoteFileName As String = "welleren.zip"
     Public Shared sUpdateMode As String = "ftp" ' local | ftp 
     Public Shared sPatchHostName As String = "ftp://ftp.updates.example/autoupdate/"
-    Public Shared sPatchHostUserName As String = "<ftp-user>"
-    Public Shared sPatchHostPassword As String = "<ftp-password>"
+    Public Shared sPatchHostUserName As String = ConfigurationManager.AppSettings("PatchHostUserName")
+    Public Shared sPatchHostPassword As String = ConfigurationManager.AppSettings("PatchHostPassword")
     ''' <summary>
     ''' InitAppVariable fills this. Its first DatabaseConfig row supplies the host, port and path
     ''' for every database.

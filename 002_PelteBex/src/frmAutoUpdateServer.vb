@@ -45,10 +45,11 @@ Public Class frmAutoUpdateServer
         AppVar.sPatchLocalPath = AppVar.dsSystemUpdate.autoupdate.Rows(0)(AppVar.dsSystemUpdate.autoupdate.local_PathColumn)
         AppVar.sDebug_ShowAll = AppVar.dsSystemUpdate.autoupdate.Rows(0)(AppVar.dsSystemUpdate.autoupdate.ShownAllColumn)
         Dim oSys As New sys
+        Dim sSysPath As String = If(Exists(sServerPath), sServerPath, AppVar.sApplicationPath)
         Try
-            oSys.ReadXml(AppVar.sApplicationPath & "\sys.xml")
+            oSys.ReadXml(sSysPath & "\sys.xml")
         Catch ex As Exception
-            PostErrorMessage("Cannot read config file(" & AppVar.sApplicationPath & "\sys.xml)")
+            PostErrorMessage("Cannot read config file(" & sSysPath & "\sys.xml)")
             Exit Sub
         End Try
         ProgressBar_Update(20)
@@ -89,14 +90,14 @@ Public Class frmAutoUpdateServer
         Else
             ProgressBar_Update(30)
             Try
-                File.Copy(AppVar.sApplicationPath & "\Database\CLINIC.DB", AppVar.sApplicationPath & "\Database\CLINIC_AutoUpdateBackup.DB", True)
+                File.Copy(AppVar.sServerApplicationPath & "\Database\CLINIC.DB", AppVar.sServerApplicationPath & "\Database\CLINIC_AutoUpdateBackup.DB", True)
             Catch ex As Exception
                 PostErrorMessage("Clinic database backup failed ......")
                 Exit Sub
             End Try
             ProgressBar_Update(40)
             Try
-                File.Copy(AppVar.sApplicationPath & "\Database\FILE.DB", AppVar.sApplicationPath & "\Database\FILE_AutoUpdateBackup.DB", True)
+                File.Copy(AppVar.sServerApplicationPath & "\Database\FILE.DB", AppVar.sServerApplicationPath & "\Database\FILE_AutoUpdateBackup.DB", True)
             Catch ex As Exception
                 PostErrorMessage("File database backup failed ......")
                 Exit Sub
@@ -121,8 +122,8 @@ Public Class frmAutoUpdateServer
                     PostMessage("Rollback database CLINIC ......")
                     Application.DoEvents()
                     Try
-                        IO.File.Delete(AppVar.sApplicationPath & "\Database\CLINIC.DB")
-                        IO.File.Move(AppVar.sApplicationPath & "\Database\CLINIC_AutoUpdateBackup.DB", AppVar.sApplicationPath & "\Database\CLINIC.DB")
+                        IO.File.Delete(AppVar.sServerApplicationPath & "\Database\CLINIC.DB")
+                        IO.File.Move(AppVar.sServerApplicationPath & "\Database\CLINIC_AutoUpdateBackup.DB", AppVar.sServerApplicationPath & "\Database\CLINIC.DB")
                     Catch ex As Exception
                         PostErrorMessage("Cannot restore database, please rename CLINIC_AutoUpdateBackup.DB to CLINIC.DB manually")
                         MsgBox("Cannot restore database, please rename CLINIC_AutoUpdateBackup.DB to CLINIC.DB manually", MsgBoxStyle.Information)
@@ -131,8 +132,8 @@ Public Class frmAutoUpdateServer
                     ProgressBar_Update(55)
                     PostMessage("Rollback database FILE ......")
                     Try
-                        IO.File.Delete(AppVar.sApplicationPath & "\Database\FILE.DB")
-                        IO.File.Move(AppVar.sApplicationPath & "\Database\FILE_AutoUpdateBackup.DB", AppVar.sApplicationPath & "\Database\FILE.DB")
+                        IO.File.Delete(AppVar.sServerApplicationPath & "\Database\FILE.DB")
+                        IO.File.Move(AppVar.sServerApplicationPath & "\Database\FILE_AutoUpdateBackup.DB", AppVar.sServerApplicationPath & "\Database\FILE.DB")
                     Catch ex As Exception
                         PostErrorMessage("Cannot restore database, please rename FILE_AutoUpdateBackup.DB to FILE.DB manually")
                         MsgBox("Cannot restore database, please rename FILE_AutoUpdateBackup.DB to FILE.DB manually", MsgBoxStyle.Information)
@@ -203,16 +204,18 @@ Public Class frmAutoUpdateServer
             End Try
             'Update Server Files
             Dim sBytes() As Byte
+            Dim olsAdded As New List(Of String)
             Try
                 PostMessage("Copying update files ......")
                 With oUpdateAction.FilesInfo
                     For Each oTmpRow As DataRow In oUpdateAction.FilesInfo.Select(String.Format("{0}='MODIFY'", .ActionColumn.ColumnName))
                         If AppVar.sDebug_ShowAll = "1" Then PostMessageDetail("Update " & oTmpRow.Item(.FullPath_ServerColumn))
                         sBytes = GetUpdateFile(CType(oTmpRow.Item(.FullPath_SeedColumn), String))
-                        Dim ofsRead As New FileStream(CType(oTmpRow.Item(.FullPath_ServerColumn), String), IO.FileMode.Create)
-                        ofsRead.Write(sBytes, 0, sBytes.Length)
-                        ofsRead.Flush()
-                        ofsRead.Close()
+                        Using ofsRead As New FileStream(CType(oTmpRow.Item(.FullPath_ServerColumn), String), IO.FileMode.Create)
+                            ofsRead.Write(sBytes, 0, sBytes.Length)
+                            ofsRead.Flush()
+                            ofsRead.Close()
+                        End Using
                     Next
 
                     For Each oTmpRow As DataRow In oUpdateAction.FilesInfo.Select(String.Format("{0}='ADD'", .ActionColumn.ColumnName))
@@ -226,10 +229,12 @@ Public Class frmAutoUpdateServer
 
                         End Try
                         sBytes = GetUpdateFile(CType(oTmpRow.Item(.FullPath_SeedColumn), String))
-                        Dim ofsRead As New FileStream(CType(oTmpRow.Item(.FullPath_ServerColumn), String), IO.FileMode.CreateNew)
-                        ofsRead.Write(sBytes, 0, sBytes.Length)
-                        ofsRead.Flush()
-                        ofsRead.Close()
+                        Using ofsRead As New FileStream(CType(oTmpRow.Item(.FullPath_ServerColumn), String), IO.FileMode.CreateNew)
+                            olsAdded.Add(CStr(oTmpRow.Item(.FullPath_ServerColumn)))
+                            ofsRead.Write(sBytes, 0, sBytes.Length)
+                            ofsRead.Flush()
+                            ofsRead.Close()
+                        End Using
                     Next
                     Try
                         For Each oTmpRow As DataRow In oUpdateAction.FilesInfo.Select(String.Format("{0}='DELETE'", .ActionColumn.ColumnName))
@@ -253,6 +258,9 @@ Public Class frmAutoUpdateServer
                     For Each oTmpRow As DataRow In oUpdateAction.FilesInfo.Select(String.Format("{0}='DELETE'", .ActionColumn.ColumnName))
                         If AppVar.sDebug_ShowAll = "1" Then PostMessageDetail("Restore " & oTmpRow.Item(.RelativePathColumn))
                         File.Copy(AppVar.sPatchDirectoryBackup & "\" & oTmpRow.Item(.RelativePathColumn), CStr(oTmpRow.Item(.FullPath_ServerColumn)), True)
+                    Next
+                    For Each sAdded As String In olsAdded
+                        File.Delete(sAdded)
                     Next
                 End With
                 Exit Sub
@@ -303,16 +311,18 @@ Public Class frmAutoUpdateServer
         FBCom.Connection = gConnection
 
         FBCom.CommandText = "SELECT CLINIC_CODE FROM M_COMPANY"
-        Dim FBDR As FbDataReader = FBCom.ExecuteReader()
-        If FBDR.Read Then
-            funcGetCompanyCode = CType(FBDR.GetValue(0), String)
-        Else
-            funcGetCompanyCode = ""
-        End If
-        FBDR.Close()
-        FBDR = Nothing
-
-        ReturnConnection(gConnection)
+        Try
+            Dim FBDR As FbDataReader = FBCom.ExecuteReader()
+            If FBDR.Read Then
+                funcGetCompanyCode = CType(FBDR.GetValue(0), String)
+            Else
+                funcGetCompanyCode = ""
+            End If
+            FBDR.Close()
+            FBDR = Nothing
+        Finally
+            ReturnConnection(gConnection)
+        End Try
     End Function
 
     Public Function funcAutoUpdateViaInternet_old() As Boolean
@@ -418,7 +428,14 @@ Public Class frmAutoUpdateServer
                     Return False
                 End If
                 PostMessage("Decompressing seed file")
-                ExtractUpdatePatch(AppVar.sPatchLocalFileName, AppVar.sPatchDirectory)
+                Try
+                    ExtractUpdatePatch(AppVar.sPatchLocalFileName, AppVar.sPatchDirectory)
+                Catch ex As Exception
+                    PostErrorMessage("Cannot extract the welleren.zip file (" & AppVar.sPatchLocalFileName & ")")
+                    PostDebugMsg("{5D834C0F-28A5-4084-980D-D537988F8F26}", ex.Message, "", False)
+                    If Directory.Exists(AppVar.sPatchDirectory & "\" & AppVar.sPatchCurrentVersion) Then Directory.Delete(AppVar.sPatchDirectory & "\" & AppVar.sPatchCurrentVersion, True)
+                    Return False
+                End Try
             End If
             Return True
         End If
@@ -538,44 +555,47 @@ Public Class frmAutoUpdateServer
         ' Set the file count to 1
         Dim filecount As Integer = 1
 
-        sr = New ZipInputStream(New FileStream(zipFilename, FileMode.Open, FileAccess.Read))
-        ze = sr.GetNextEntry()
-        Directory.CreateDirectory(ExtractDir)
-        Dim sExtractDirFull As String = Path.GetFullPath(ExtractDir)
-        Dim iProgressCounter As Integer = 0
-        While Not (ze Is Nothing)
+        Try
+            sr = New ZipInputStream(New FileStream(zipFilename, FileMode.Open, FileAccess.Read))
+            ze = sr.GetNextEntry()
+            Directory.CreateDirectory(ExtractDir)
+            Dim sExtractDirFull As String = Path.GetFullPath(ExtractDir)
+            Dim iProgressCounter As Integer = 0
+            While Not (ze Is Nothing)
 
-            If Not IsInsideFolder(sExtractDirFull, ExtractDir & "\" & ze.Name) Then
-                PostWarningMessage(String.Format("Skip entry outside extract folder: {0}", ze.Name))
-            ElseIf ze.IsDirectory Then
-                Directory.CreateDirectory(ExtractDir & "\" & ze.Name)
-            Else
-                If Not Directory.Exists(ExtractDir & "\" & Path.GetDirectoryName(ze.Name)) Then
-                    Directory.CreateDirectory(ExtractDir & "\" & Path.GetDirectoryName(ze.Name))
-                End If
-                sw = New FileStream(ExtractDir & "\" & ze.Name, FileMode.OpenOrCreate, FileAccess.Write)
-                Dim data(4096) As Byte
-                Count = sr.Read(data, 0, 4096)
-                While Count > 0
-                    sw.Write(data, 0, Count)
-                    iProgressCounter = iProgressCounter + 1
-                    If iProgressCounter > 800 Then
-                        ProgressBar_Increase(1)
-                        Application.DoEvents()
-                        iProgressCounter = 0
+                If Not IsInsideFolder(sExtractDirFull, ExtractDir & "\" & ze.Name) Then
+                    PostWarningMessage(String.Format("Skip entry outside extract folder: {0}", ze.Name))
+                ElseIf ze.IsDirectory Then
+                    Directory.CreateDirectory(ExtractDir & "\" & ze.Name)
+                Else
+                    If Not Directory.Exists(ExtractDir & "\" & Path.GetDirectoryName(ze.Name)) Then
+                        Directory.CreateDirectory(ExtractDir & "\" & Path.GetDirectoryName(ze.Name))
                     End If
+                    sw = New FileStream(ExtractDir & "\" & ze.Name, FileMode.OpenOrCreate, FileAccess.Write)
+                    Dim data(4096) As Byte
                     Count = sr.Read(data, 0, 4096)
-                End While
-                sw.Close()
-            End If
-            Try
-                ze = sr.GetNextEntry()
-            Catch ex As Exception
-                ze = Nothing
-            End Try
-        End While
-        If Not sr Is Nothing Then sr.Close()
-        If Not sw Is Nothing Then sw.Close()
+                    While Count > 0
+                        sw.Write(data, 0, Count)
+                        iProgressCounter = iProgressCounter + 1
+                        If iProgressCounter > 800 Then
+                            ProgressBar_Increase(1)
+                            Application.DoEvents()
+                            iProgressCounter = 0
+                        End If
+                        Count = sr.Read(data, 0, 4096)
+                    End While
+                    sw.Close()
+                End If
+                Try
+                    ze = sr.GetNextEntry()
+                Catch ex As Exception
+                    Throw
+                End Try
+            End While
+        Finally
+            If Not sr Is Nothing Then sr.Close()
+            If Not sw Is Nothing Then sw.Close()
+        End Try
     End Sub
 
     Private Function IsInsideFolder(ByVal sBaseFull As String, ByVal sTarget As String) As Boolean
@@ -620,37 +640,43 @@ Public Class frmAutoUpdateServer
         Dim sScript As String
         Dim aUnformatedSQLS() As String
         sFolder = AppVar.sPatchDirectory & "\" & AppVar.sPatchCurrentVersion & "\PatchInfo\SQL\Clinic"
-        With oUpdateProfile.DB_Update
-            For Each sFileVersion As String In olsUpdateVersion
-                PostMessage(String.Format("Updating DB to version {0}", sFileVersion))
-                sUpdateFile = oUpdateProfile.DB_Update.Rows.Find(sFileVersion).Item(.UpdateSQLFile_ClinicColumn)
-                Dim sr As StreamReader
-                sr = New StreamReader(sFolder & "\" & sUpdateFile)
-                sScript = sr.ReadToEnd
-                'Breaking SQLs
-                aUnformatedSQLS = BreakSQLsfromString(sScript)
-                sr.Close()
-                'Run these SQLs
-                'AND THEN UPDATE CURRENT VERSION
-                For i As Integer = 0 To aUnformatedSQLS.Length - 1
-                    FBTransaction = gConnection.BeginTransaction
-                    Try
-                        Dim FBCom As New FbCommand(aUnformatedSQLS(i), gConnection, FBTransaction)
-                        FBCom.ExecuteNonQuery()
-                        FBTransaction.Commit()
-                    Catch ex As Exception
-                        If AppVar.sDebug_ShowAll = "1" Then PostErrorMessage(String.Format("SQL Error : {0}", Strings.Left(aUnformatedSQLS(i).ToString, 300)))
-                        PostDebugMsg("{1E2A2C72-E32D-46c1-9A7C-EEF0EE6C2C33}", ex.Message, "", False)
-                        FBTransaction.Rollback()
-                        bUpdateFailed = True
-                    End Try
+        Try
+            With oUpdateProfile.DB_Update
+                For Each sFileVersion As String In olsUpdateVersion
+                    PostMessage(String.Format("Updating DB to version {0}", sFileVersion))
+                    sUpdateFile = oUpdateProfile.DB_Update.Rows.Find(sFileVersion).Item(.UpdateSQLFile_ClinicColumn)
+                    Dim sr As StreamReader
+                    sr = New StreamReader(sFolder & "\" & sUpdateFile)
+                    sScript = sr.ReadToEnd
+                    'Breaking SQLs
+                    aUnformatedSQLS = BreakSQLsfromString(sScript)
+                    sr.Close()
+                    'Run these SQLs
+                    'AND THEN UPDATE CURRENT VERSION
+                    For i As Integer = 0 To aUnformatedSQLS.Length - 1
+                        FBTransaction = gConnection.BeginTransaction
+                        Try
+                            Dim FBCom As New FbCommand(aUnformatedSQLS(i), gConnection, FBTransaction)
+                            FBCom.ExecuteNonQuery()
+                            FBTransaction.Commit()
+                        Catch ex As Exception
+                            If AppVar.sDebug_ShowAll = "1" Then PostErrorMessage(String.Format("SQL Error : {0}", Strings.Left(aUnformatedSQLS(i).ToString, 300)))
+                            PostDebugMsg("{1E2A2C72-E32D-46c1-9A7C-EEF0EE6C2C33}", ex.Message, "", False)
+                            FBTransaction.Rollback()
+                            bUpdateFailed = True
+                        End Try
+                    Next
+                    If bUpdateFailed Then
+                        PostDebugMsg("{32126636-B119-4bd3-937E-EC0AF7471D2D}", String.Format("DB Update Failed, ref:file {0}", sUpdateFile), "", True)
+                    End If
                 Next
-                If bUpdateFailed Then
-                    PostDebugMsg("{32126636-B119-4bd3-937E-EC0AF7471D2D}", String.Format("DB Update Failed, ref:file {0}", sUpdateFile), "", True)
-                End If
-            Next
-        End With
-        ReturnConnection(gConnection)
+            End With
+        Catch ex As Exception
+            PostDebugMsg("{227E07C7-5812-4142-8CF4-BFAB749810B9}", ex.Message, "", False)
+            bUpdateFailed = True
+        Finally
+            ReturnConnection(gConnection)
+        End Try
         Return Not bUpdateFailed
     End Function
 
@@ -659,13 +685,14 @@ Public Class frmAutoUpdateServer
         Dim olRestSQL As String
         Dim aryList As New ArrayList
         olRestSQL = String.Copy(sSQL)
-        While olRestSQL.IndexOf("COMMIT;") > 0
+        While olRestSQL.IndexOf("COMMIT;") >= 0
             aSQLSubString = olRestSQL.Substring(0, olRestSQL.IndexOf("COMMIT;"))
             olRestSQL = olRestSQL.Substring(olRestSQL.IndexOf("COMMIT;") + "COMMIT;".Length)
             'String Replace here
             aSQLSubString = aSQLSubString.Replace("<CLINICCODE>", AppVar.sClinicCode.Trim)
-            aryList.Add(aSQLSubString)
+            If aSQLSubString.Trim <> "" Then aryList.Add(aSQLSubString)
         End While
+        If olRestSQL.Trim <> "" Then aryList.Add(olRestSQL.Replace("<CLINICCODE>", AppVar.sClinicCode.Trim))
         Return aryList.ToArray(GetType(String))
     End Function
 
@@ -785,7 +812,7 @@ Public Class frmAutoUpdateServer
                         End If
                     Next
                 Catch ex As Exception
-
+                    Throw
                 End Try
             Loop
 

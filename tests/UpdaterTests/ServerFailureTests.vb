@@ -37,6 +37,24 @@ Public Class ServerFailureTests
     End Sub
 
     <Fact>
+    Public Sub DamagedPatchStopsTheUpdate()
+        Using oServer As New ServerRun
+            oServer.MakePatch(ServerRun.FtpFolder)
+            ' The archive ends in the middle of the header of one of its entries.
+            Dim sZip As String = Path.Combine(ServerRun.FtpFolder, "welleren.zip")
+            Dim abZip As Byte() = File.ReadAllBytes(sZip)
+            File.WriteAllBytes(sZip, abZip.Take(Text.Encoding.ASCII.GetString(abZip).IndexOf("1.1.0/Server/Welcome.txt")).ToArray())
+            Dim olsFiles As List(Of String) = oServer.Files()
+            oServer.Start()
+            Assert.True(oServer.Run.Screen.WaitFor("Cannot extract the welleren.zip file"))
+            Thread.Sleep(1000)
+            Assert.False(oServer.Run.Screen.Seen("Do you want to update the database manually?"), "the update went on")
+            Assert.Equal(olsFiles, oServer.Files())
+            Assert.False(Directory.Exists(oServer.FilePath("Seed/1.1.0")), "the part of the patch that was extracted was kept")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MissingFileOnFtpStopsTheUpdate()
         Using oServer As New ServerRun
             oServer.MakePatch(ServerRun.FtpFolder)

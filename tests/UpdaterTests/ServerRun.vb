@@ -41,7 +41,7 @@ Public NotInheritable Class ServerRun
     ''' <summary>The rows of a query on the server's CLINIC.DB, each as its values joined by "|".</summary>
     Public Function Query(ByVal sSQL As String, ByVal ParamArray aoParameters() As Object) As List(Of String)
         Dim oBuilder As New FbConnectionStringBuilder With {.DataSource = "127.0.0.1", .Port = 3050, .Database = FilePath("Database/CLINIC.DB"),
-            .UserID = PelteBex.AppVar.sSysDBConnUserID, .Password = PelteBex.AppVar.sSysDBConnUserPW, .Charset = "UNICODE_FSS", .Pooling = False}
+            .UserID = PelteBex.AppVar.sSysDBConnUserID, .Password = Setting(Folder, "SysDBConnUserPW"), .Charset = "UNICODE_FSS", .Pooling = False}
         Dim olsRows As New List(Of String)
         Using oConnection As New FbConnection(oBuilder.ToString())
             oConnection.Open()
@@ -69,6 +69,11 @@ Public NotInheritable Class ServerRun
     ''' </summary>
     Public Function Files() As List(Of String)
         Return ProgramRun.Snapshot(Folder).FindAll(Function(s) Not {"/Database/", "/Autoupdate/", "/Seed/", "/Backup/", "/Log/"}.Any(Function(f) s.StartsWith(f)))
+    End Function
+
+    ''' <summary>The setting sKey of the server updater in the folder (its PelteBex.exe.config).</summary>
+    Public Shared Function Setting(ByVal sFolder As String, ByVal sKey As String) As String
+        Return ConfigurationManager.OpenExeConfiguration(Path.Combine(sFolder, "PelteBex.exe")).AppSettings.Settings(sKey).Value
     End Function
 
     Public Function HasTable(ByVal sTable As String) As Boolean

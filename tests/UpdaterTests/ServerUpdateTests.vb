@@ -31,6 +31,37 @@ Public Class ServerUpdateTests
     End Sub
 
     <Fact>
+    Public Sub UpdaterOutsideTheServerFolderUpdatesTheServer()
+        Using oServer As New ServerRun
+            oServer.MakePatch(ServerRun.FtpFolder)
+            Using oUpdater As New ProgramRun(ProgramRun.CopyOfOutput("002_PelteBex/src"))
+                ' The updater's own sys.xml is not the server's and says another version.
+                File.WriteAllText(oUpdater.FilePath("sys.xml"), File.ReadAllText(oUpdater.FilePath("sys.xml")).Replace("<Server_Version>1.0.0<", "<Server_Version>1.1.0<"))
+                oUpdater.Start("PelteBex.exe", oServer.Folder)
+                oUpdater.Screen.Click("No")
+                Assert.True(oUpdater.Screen.WaitFor("Updated successfully"))
+            End Using
+            Assert.True(File.Exists(oServer.FilePath("Database/FILE_AutoUpdateBackup.DB")), "FILE.DB of the server was not backed up")
+            Assert.False(File.Exists(oServer.FilePath("Database/CLINIC_AutoUpdateBackup.DB")), "the backup of CLINIC.DB was not cleaned up")
+            Assert.Equal({"1|1.0.5|KA1", "2|1.1.0|KA1"}, oServer.Query("SELECT STEP, VERSION_TO, CLINIC_CODE FROM T_PATCH_LOG ORDER BY STEP"))
+            Assert.Equal(4, Regex.Matches(File.ReadAllText(oServer.FilePath("sys.xml")), "_Version>1\.1\.0<").Count)
+        End Using
+    End Sub
+
+    ''' <summary>The passwords and the FTP account are settings of PelteBex.exe.config, not strings of PelteBex.exe.</summary>
+    <Fact>
+    Public Sub CredentialsAreSettingsNotPartOfTheProgram()
+        Dim sFolder As String = ProgramRun.OutputFolder("002_PelteBex/src")
+        Dim oLatin1 As Text.Encoding = Text.Encoding.GetEncoding(28591)
+        Dim sProgram As String = oLatin1.GetString(File.ReadAllBytes(Path.Combine(sFolder, "PelteBex.exe")))
+        For Each sKey As String In {"SysDBConnUserPW", "PatchHostUserName", "PatchHostPassword"}
+            Dim sValue As String = ServerRun.Setting(sFolder, sKey)
+            Assert.False(String.IsNullOrEmpty(sValue), sKey)
+            Assert.DoesNotContain(oLatin1.GetString(Text.Encoding.Unicode.GetBytes(sValue)), sProgram)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub LocalPatchWithManualDatabaseUpdateSkipsDatabase()
         Using oServer As New ServerRun
             oServer.SetXml("Systemupdate.xml", "Update_Mode", "local")
