@@ -78,10 +78,11 @@ Public Class AutoUpdateFunc
             Console.WriteLine(String.Format("{0}_{1}_{2}", sDebugCode, sMsg, sStackTrace))
             ' The file is opened in append mode. Any write error is only printed to the console
             ' and never rethrown.
-            Dim oStreamWriter As New System.IO.StreamWriter(sDestPath & "\AutoUpdateLog.txt", True, System.Text.Encoding.UTF8)
-            oStreamWriter.WriteLine(String.Format("{0}: {1}_{2}_{3}", Date.Now, sDebugCode, sMsg, sStackTrace))
-            oStreamWriter.Flush()
-            oStreamWriter.Close()
+            Using oStreamWriter As New System.IO.StreamWriter(sDestPath & "\AutoUpdateLog.txt", True, System.Text.Encoding.UTF8)
+                oStreamWriter.WriteLine(String.Format("{0}: {1}_{2}_{3}", Date.Now, sDebugCode, sMsg, sStackTrace))
+                oStreamWriter.Flush()
+                oStreamWriter.Close()
+            End Using
         Catch e As Exception
             Console.WriteLine(e.Message)
         End Try
@@ -90,10 +91,11 @@ Public Class AutoUpdateFunc
         Try
             Console.WriteLine(String.Format("{0}_{1}", sDebugCode, sMsg))
             ' The file sits in the application folder, and no folder is created for it.
-            Dim oStreamWriter As New System.IO.StreamWriter(AutoUpdateVar.sApplicationPath & "\DebugPublish.txt", True, System.Text.Encoding.UTF8)
-            oStreamWriter.WriteLine(String.Format("{0}: {1}_{2}", Date.Now, sDebugCode, sMsg))
-            oStreamWriter.Flush()
-            oStreamWriter.Close()
+            Using oStreamWriter As New System.IO.StreamWriter(AutoUpdateVar.sApplicationPath & "\DebugPublish.txt", True, System.Text.Encoding.UTF8)
+                oStreamWriter.WriteLine(String.Format("{0}: {1}_{2}", Date.Now, sDebugCode, sMsg))
+                oStreamWriter.Flush()
+                oStreamWriter.Close()
+            End Using
         Catch e As Exception
             Console.WriteLine(e.Message)
         End Try

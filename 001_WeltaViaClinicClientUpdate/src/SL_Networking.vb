@@ -7,9 +7,10 @@ Public Class SL_Networking
     Public Shared Function SendAndReturnMessageOnServer(ByVal sMessage As String) As String
 
         Dim sResult As String = Nothing
+        Dim clientex As TcpClient = Nothing
         Try
             Dim iServerPort As Int32 = Int32.Parse(AutoUpdateVar.sServerListenPort)
-            Dim clientex As New TcpClient(AutoUpdateVar.sServerIP, iServerPort)
+            clientex = New TcpClient(AutoUpdateVar.sServerIP, iServerPort)
             ' Client start 
             Dim oBin As [Byte]() = System.Text.Encoding.ASCII.GetBytes(sMessage)
 
@@ -28,7 +29,7 @@ Public Class SL_Networking
                     oBin = TrimByte(oBin, t)
                 End If
                 aReturn.Add(oBin)
-            Loop While stm.DataAvailable
+            Loop While t > 0
 
             responseData = System.Text.Encoding.ASCII.GetString(CombineByteListToByteArray(aReturn))
             sResult = responseData.ToString
@@ -39,6 +40,8 @@ Public Class SL_Networking
             Console.WriteLine("ArgumentNullException: {0}", e)
         Catch e As SocketException
             Console.WriteLine("SocketException: {0}", e)
+        Finally
+            If clientex IsNot Nothing Then clientex.Close()
         End Try
 
         Return sResult
@@ -63,8 +66,10 @@ Public Class SL_Networking
     End Function
     ''The above is UI and SL shared 
     Public Shared Sub GetUpdateFileFromServer(ByVal sServerFilePath As String, ByVal sClientFilePath As String, ByVal iSize As Integer)
+        Dim client As TcpClient = Nothing
+        Dim newFile As System.IO.FileStream = Nothing
         Try
-            Dim client As New TcpClient(AutoUpdateVar.sServerIP, 5005)
+            client = New TcpClient(AutoUpdateVar.sServerIP, 5005)
 
             ' Client start 
 
@@ -81,18 +86,19 @@ Public Class SL_Networking
             Dim iTotalRead As Int32 = 0
 
             Do
-                If stm.DataAvailable Then
-                    Bin = New [Byte](256) {}
-                    t = stm.Read(Bin, 0, Bin.Length)
-                    iTotalRead = iTotalRead + t
-                    If t <> Bin.Length Then
-                        Bin = TrimByte(Bin, t)
-                    End If
-                    aReturn.Add(Bin)
+                Bin = New [Byte](256) {}
+                t = stm.Read(Bin, 0, Bin.Length)
+                iTotalRead = iTotalRead + t
+                If t <> Bin.Length Then
+                    Bin = TrimByte(Bin, t)
                 End If
-            Loop While iTotalRead < iSize
+                aReturn.Add(Bin)
+            Loop While iTotalRead < iSize And t > 0
+            If iTotalRead < iSize Then
+                Throw New IOException(String.Format("The server closed the connection after {0} of {1} bytes of {2}", iTotalRead, iSize, sServerFilePath))
+            End If
             Dim oAllByte As Byte() = CombineByteListToByteArray(aReturn)
-            Dim newFile As New System.IO.FileStream(sClientFilePath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            newFile = New System.IO.FileStream(sClientFilePath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             newFile.Write(oAllByte, 0, oAllByte.Length)
             newFile.Flush()
             newFile.Close()
@@ -101,10 +107,13 @@ Public Class SL_Networking
             client.Close()
         Catch e As ArgumentNullException
             Console.WriteLine("ArgumentNullException: {0}", e)
-
+            Throw
         Catch e As SocketException
             Console.WriteLine("SocketException: {0}", e)
-
+            Throw
+        Finally
+            If newFile IsNot Nothing Then newFile.Close()
+            If client IsNot Nothing Then client.Close()
         End Try
     End Sub
 End Class

@@ -33,7 +33,7 @@ Public Class SharedFunc
         Return oItemTBL
     End Function
     Public Shared Function Get_AgeByDOB(ByVal dDOB As Date) As String
-        Dim iAge As String = (DateDiff(DateInterval.Month, dDOB, DateTime.Now) \ 12).ToString
+        Dim iAge As String = ((DateDiff(DateInterval.Month, dDOB, DateTime.Now) - If(DateTime.Now.Day < dDOB.Day, 1, 0)) \ 12).ToString
         Return iAge
     End Function
     Public Shared Function Get_MonthName(ByVal sMonth As String) As String
@@ -101,6 +101,7 @@ Public Class SharedFunc
                 System.IO.File.SetAttributes(sTempFilePath, IO.FileAttributes.Normal)
                 System.IO.File.Delete(sTempFilePath)
             Catch ex As Exception
+                AutoUpdateFunc.Show_Warning("The file is already opened, please close it first", "")
                 Exit Sub
             End Try
         End If
@@ -112,8 +113,8 @@ Public Class SharedFunc
         oProcess.StartInfo.FileName = sTempFilePath
         Try
 
-            oProcess.Start()
             AddHandler oProcess.Exited, AddressOf SharedFunc.ProcessExited
+            oProcess.Start()
         Catch ex As System.ComponentModel.Win32Exception
             System.IO.File.SetAttributes(sTempFilePath, IO.FileAttributes.Normal)
             System.IO.File.Delete(sTempFilePath)

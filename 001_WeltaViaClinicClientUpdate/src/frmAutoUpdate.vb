@@ -65,6 +65,7 @@ Public Class frmAutoUpdate
             sServerClientVersion = ghoSL_AutoUpdate.GetClientVersion()
         Catch ex As Exception
             Me.Close()
+            Exit Sub
         End Try
         If (sServerClientVersion <> sClientCurrentVersion) Then
             Me.Visible = True
@@ -173,14 +174,17 @@ Public Class frmAutoUpdate
             Dim oDR_Add As DataRow
             Dim byDownload() As Byte
             Dim oFS As System.IO.FileStream
+            Dim olsAdded As New List(Of String)
             Try
                 For Each oDR_Modified In oUpdateFileStructure.FilesInfo.Select(String.Format("{0}='MODIFY'", oUpdateFileStructure.FilesInfo.ActionColumn.ColumnName))
                     PostMessageDetail("Update " & oDR_Modified(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn))
                     byDownload = ghoSL_AutoUpdate.GetUpdateFile(oDR_Modified(oUpdateFileStructure.FilesInfo.FullPath_SeedColumn))
                     oFS = New System.IO.FileStream(oDR_Modified(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn), IO.FileMode.Create)
-                    oFS.Write(byDownload, 0, byDownload.Length)
-                    oFS.Flush()
-                    oFS.Close()
+                    Using oFS
+                        oFS.Write(byDownload, 0, byDownload.Length)
+                        oFS.Flush()
+                        oFS.Close()
+                    End Using
                 Next
                 For Each oDR_Add In oUpdateFileStructure.FilesInfo.Select(String.Format("{0}='ADD'", oUpdateFileStructure.FilesInfo.ActionColumn.ColumnName))
                     If (Not IsInsideApplicationPath(oDR_Add(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn).ToString)) Then
@@ -196,9 +200,12 @@ Public Class frmAutoUpdate
                     PostMessageDetail("Add " & oDR_Add(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn))
                     byDownload = ghoSL_AutoUpdate.GetUpdateFile(oDR_Add(oUpdateFileStructure.FilesInfo.FullPath_SeedColumn))
                     oFS = New System.IO.FileStream(oDR_Add(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn), IO.FileMode.CreateNew)
-                    oFS.Write(byDownload, 0, byDownload.Length)
-                    oFS.Flush()
-                    oFS.Close()
+                    Using oFS
+                        olsAdded.Add(oDR_Add(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn))
+                        oFS.Write(byDownload, 0, byDownload.Length)
+                        oFS.Flush()
+                        oFS.Close()
+                    End Using
 
                 Next
             Catch ex As Exception
@@ -208,13 +215,16 @@ Public Class frmAutoUpdate
                     PostMessageDetail("Restore " & oDR_Rollback(oUpdateFileStructure.FilesInfo.RelativePathColumn))
                     System.IO.File.Copy(sApplicationPath & "\Backup\" & oDR_Rollback(oUpdateFileStructure.FilesInfo.RelativePathColumn), oDR_Rollback(oUpdateFileStructure.FilesInfo.FullPath_ClientColumn), True)
                 Next
+                For Each sAdded As String In olsAdded
+                    System.IO.File.Delete(sAdded)
+                Next
                 Exit Function
             End Try
 
             ProgressBarX1.Value = 70
             PostMessage("Updating version code  ... ")
             oDS_ClientSys.Version.Rows(0)(oDS_ClientSys.Version.ClientVersionColumn) = sClientLastestVersion
-            oDS_ClientSys.WriteXml(String.Format("{0}", "ClientSys.xml"))
+            oDS_ClientSys.WriteXml(String.Format("{0}\{1}", sApplicationPath, "ClientSys.xml"))
             ProgressBarX1.Value = 80
 
             ProgressBarX1.Value = 90
@@ -357,6 +367,7 @@ Public Class frmAutoUpdate
                         End If
                     Next
                 Catch ex As Exception
+                    Throw
                 End Try
             End While
             Return oReturn

@@ -1,4 +1,8 @@
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+Imports System.Threading.Tasks
 Imports WeltaVia.ClinicClientUpdate
 
 ''' <summary>SL_Networking of the client against the clinic server stand-in, set up as the client sets itself up.</summary>
@@ -34,7 +38,43 @@ Public Class ClientNetworkingTests
         Assert.Equal(abFile, File.ReadAllBytes(sClientFile))
     End Sub
 
+    <Fact>
+    Public Sub ReplyInSeveralPartsComesBackWhole()
+        Dim oListener As New TcpListener(IPAddress.Loopback, 0)
+        oListener.Start()
+        AutoUpdateVar.sServerListenPort = CType(oListener.LocalEndpoint, IPEndPoint).Port.ToString()
+        Dim oReply As Task = Task.Run(
+            Sub()
+                Using oClient As TcpClient = oListener.AcceptTcpClient()
+                    Dim oStream As NetworkStream = oClient.GetStream()
+                    oStream.Read(New Byte(99) {}, 0, 100)
+                    oStream.Write(Text.Encoding.ASCII.GetBytes("first part;"), 0, 11)
+                    Thread.Sleep(300)
+                    oStream.Write(Text.Encoding.ASCII.GetBytes("second part"), 0, 11)
+                End Using
+            End Sub)
+        Assert.Equal("first part;second part", SL_Networking.SendAndReturnMessageOnServer("parts?"))
+        oReply.Wait()
+        oListener.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub FetchFailuresReachTheCaller()
+        Dim sServerFile As String = Path.Combine(sServerFolder, "ClientUpdatePath", "Help.txt")
+        Dim sClientFile As String = Path.Combine(ProgramRun.NewFolder(), "Help.txt")
+        ' The server sends fewer bytes than asked for, and closes the connection.
+        Dim oFetch As Task = Task.Run(Sub() SL_Networking.GetUpdateFileFromServer(sServerFile, sClientFile, CInt(New FileInfo(sServerFile).Length) + 1))
+        Assert.IsType(Of IOException)(Assert.Throws(Of AggregateException)(Sub() oFetch.Wait(10000)).InnerException)
+        Assert.False(File.Exists(sClientFile))
+        ' No server answers.
+        oServer.Kill()
+        oServer.WaitForExit()
+        Assert.Throws(Of SocketException)(Sub() SL_Networking.GetUpdateFileFromServer(sServerFile, sClientFile, 1))
+        Assert.False(File.Exists(sClientFile))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        If oServer.HasExited Then Return
         oServer.Kill()
         oServer.WaitForExit()
     End Sub

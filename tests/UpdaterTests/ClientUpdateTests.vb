@@ -26,7 +26,7 @@ Public Class ClientUpdateTests
         Directory.CreateDirectory(oClient.FilePath("Reports"))
         File.WriteAllText(oClient.FilePath("Reports/Daily.rpt"), "old daily report")
         StartServer()
-        oClient.Start("WelleRenClientUpdater.exe")
+        oClient.Start("WelleRenClientUpdater.exe", "", ProgramRun.NewFolder())
         Assert.True(oClient.Screen.WaitFor("Live update completed"))
         Assert.True(oClient.Screen.WaitFor("Close (6)"))
         Assert.True(oClient.Screen.ProgressBarFull("ProgressBarX1"))

@@ -80,8 +80,9 @@ Public NotInheritable Class ProgramRun
         Return oServer
     End Function
 
-    Public Sub Start(ByVal sExe As String, Optional ByVal sArguments As String = "")
-        oProcess = StartMono(Folder, sExe, sArguments)
+    ''' <summary>Starts the program of the folder, in the folder or in another working folder.</summary>
+    Public Sub Start(ByVal sExe As String, Optional ByVal sArguments As String = "", Optional ByVal sWorkingFolder As String = Nothing)
+        oProcess = StartMono(If(sWorkingFolder, Folder), Path.Combine(Folder, sExe), sArguments)
     End Sub
 
     Public Function WaitForExit(Optional ByVal iSeconds As Integer = 60) As Boolean

@@ -108,6 +108,12 @@ Public Class HelperRuleTests
     End Sub
 
     <Fact>
+    Public Sub AgeCountsOnlyBirthdaysThatHavePassed()
+        Assert.Equal("30", SharedFunc.Get_AgeByDOB(Date.Today.AddYears(-30)))
+        Assert.Equal("29", SharedFunc.Get_AgeByDOB(Date.Today.AddYears(-30).AddDays(1)))
+    End Sub
+
+    <Fact>
     Public Sub TrimDateSecondDropsTheSeconds()
         Assert.Equal(New DateTime(2026, 12, 15, 10, 20, 0, 250), SharedFunc.Trim_DateSecond(New DateTime(2026, 12, 15, 10, 20, 35, 250)))
     End Sub
