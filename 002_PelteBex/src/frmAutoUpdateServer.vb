@@ -761,6 +761,7 @@ Public Class frmAutoUpdateServer
         olsExcludeFiles.Add((sInitialPath & "\PatchInfo.xml").ToUpper)
         olsExcludeFiles.Add((sInitialPath & "\WelleRen.pa").ToUpper)
         olsExcludeFiles.Add((sInitialPath & "\PelteBex.exe").ToUpper)
+        olsExcludeFiles.Add((sInitialPath & "\PelteBex.exe.config").ToUpper)    'its settings hold the credentials
         olsExcludeFiles.Add((sInitialPath & "\Systemupdate.xml").ToUpper)
 
         Try

@@ -9,6 +9,9 @@ Public Class ServerUpdateTests
         Using oServer As New ServerRun
             oServer.MakePatch(ServerRun.FtpFolder)
             Dim sOldReadme As String = File.ReadAllText(oServer.FilePath("Readme.txt"))
+            ' The server's own settings of the updater, which the patch's must not replace.
+            File.AppendAllText(oServer.FilePath("PelteBex.exe.config"), "<!-- this server -->")
+            Dim sSettings As String = File.ReadAllText(oServer.FilePath("PelteBex.exe.config"))
             oServer.Start()
             oServer.Run.Screen.Click("No")
             Assert.True(oServer.Run.Screen.WaitFor("Updated successfully"))
@@ -24,6 +27,7 @@ Public Class ServerUpdateTests
             Assert.True(File.Exists(oServer.FilePath("Backup/Obsolete.txt")))
             Assert.False(File.Exists(oServer.FilePath("Obsolete.txt")), "the file the patch lacks was not deleted")
             Assert.True(File.Exists(oServer.FilePath("Config/PRINTERS.XML")), "the new config file was not added")
+            Assert.Equal(sSettings, File.ReadAllText(oServer.FilePath("PelteBex.exe.config")))
 
             Assert.Equal(4, Regex.Matches(File.ReadAllText(oServer.FilePath("sys.xml")), "_Version>1\.1\.0<").Count)
             Assert.True(oServer.Run.Screen.WaitFor("WelleRen Server Setting - " & oServer.Folder), "the server settings program was not started")
