@@ -46,10 +46,9 @@ Public Class AutoUpdateFunc
         AutoUpdateVar.sClientPort = sClientListenPort
     End Sub
     Public Shared Function file_GetFileName(ByVal sFilePath As String) As String
-        Dim sTemp As String = sFilePath
         Dim sFileName As String
         Dim asFile() As String
-        asFile = sTemp.Split(New Char() {"\"c})
+        asFile = sFilePath.Split(New Char() {"\"c})
         ' A path with no backslash comes back whole, and a trailing backslash gives an empty
         ' string. Forward slashes are not split.
         sFileName = asFile(asFile.Length - 1)

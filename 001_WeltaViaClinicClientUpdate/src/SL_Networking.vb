@@ -7,41 +7,39 @@ Public Class SL_Networking
     Public Shared Function SendAndReturnMessageOnServer(ByVal sMessage As String) As String
 
         Dim sResult As String = Nothing
-        Dim clientex As TcpClient = Nothing
+        Dim client As TcpClient = Nothing
         Try
             Dim iServerPort As Int32 = Int32.Parse(AutoUpdateVar.sServerListenPort)
-            clientex = New TcpClient(AutoUpdateVar.sServerIP, iServerPort)
+            client = New TcpClient(AutoUpdateVar.sServerIP, iServerPort)
             ' Client start 
             Dim oBin As [Byte]() = System.Text.Encoding.ASCII.GetBytes(sMessage)
 
-            Dim stm As NetworkStream = clientex.GetStream()
+            Dim stm As NetworkStream = client.GetStream()
             stm.Write(oBin, 0, oBin.Length)
-            Dim responseData As String = String.Empty
 
             ' Read the Tcp Server Response Bytes. 
             Dim aReturn As New List(Of [Byte]())
 
-            Dim t As Int32 = 0
+            Dim iReadByte As Int32 = 0
             Do
                 oBin = New [Byte](1024) {}
-                t = stm.Read(oBin, 0, oBin.Length)
-                If t <> oBin.Length Then
-                    oBin = TrimByte(oBin, t)
+                iReadByte = stm.Read(oBin, 0, oBin.Length)
+                If iReadByte <> oBin.Length Then
+                    oBin = TrimByte(oBin, iReadByte)
                 End If
                 aReturn.Add(oBin)
-            Loop While t > 0
+            Loop While iReadByte > 0
 
-            responseData = System.Text.Encoding.ASCII.GetString(CombineByteListToByteArray(aReturn))
-            sResult = responseData.ToString
+            sResult = System.Text.Encoding.ASCII.GetString(CombineByteListToByteArray(aReturn))
             ' Close everything.
             stm.Close()
-            clientex.Close()
+            client.Close()
         Catch e As ArgumentNullException
             Console.WriteLine("ArgumentNullException: {0}", e)
         Catch e As SocketException
             Console.WriteLine("SocketException: {0}", e)
         Finally
-            If clientex IsNot Nothing Then clientex.Close()
+            If client IsNot Nothing Then client.Close()
         End Try
 
         Return sResult
@@ -73,27 +71,27 @@ Public Class SL_Networking
 
             ' Client start 
 
-            Dim Bin As [Byte]() = System.Text.Encoding.ASCII.GetBytes(sServerFilePath)
+            Dim oBin As [Byte]() = System.Text.Encoding.ASCII.GetBytes(sServerFilePath)
 
             ' Get a client stream for reading and writing. 
             Dim stm As NetworkStream = client.GetStream()
 
             ' Send the message to the connected TcpServer.
-            stm.Write(Bin, 0, Bin.Length)
+            stm.Write(oBin, 0, oBin.Length)
 
             Dim aReturn As New List(Of [Byte]())
-            Dim t As Int32 = 0
+            Dim iReadByte As Int32 = 0
             Dim iTotalRead As Int32 = 0
 
             Do
-                Bin = New [Byte](256) {}
-                t = stm.Read(Bin, 0, Bin.Length)
-                iTotalRead = iTotalRead + t
-                If t <> Bin.Length Then
-                    Bin = TrimByte(Bin, t)
+                oBin = New [Byte](256) {}
+                iReadByte = stm.Read(oBin, 0, oBin.Length)
+                iTotalRead = iTotalRead + iReadByte
+                If iReadByte <> oBin.Length Then
+                    oBin = TrimByte(oBin, iReadByte)
                 End If
-                aReturn.Add(Bin)
-            Loop While iTotalRead < iSize And t > 0
+                aReturn.Add(oBin)
+            Loop While iTotalRead < iSize And iReadByte > 0
             If iTotalRead < iSize Then
                 Throw New IOException(String.Format("The server closed the connection after {0} of {1} bytes of {2}", iTotalRead, iSize, sServerFilePath))
             End If

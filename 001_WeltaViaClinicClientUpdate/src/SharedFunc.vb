@@ -2,10 +2,10 @@ Public Class SharedFunc
     Public Shared Function Trim_DateSecond(ByVal dtDate As DateTime) As DateTime
         Return dtDate.AddSeconds(dtDate.Second * -1)
     End Function
-    Public Shared Function GetNumericPartyFromString(ByVal sText As String) As Object
+    Public Shared Function GetNumericPartFromString(ByVal sText As String) As Object
         Dim oLock As New Object
         SyncLock oLock
-            Dim cFrontRear As Double
+            Dim dNumber As Double
             Dim cArrText() As Char = sText.ToCharArray
             Dim sCharS As String
             Dim oStrBuilder As New Text.StringBuilder
@@ -15,8 +15,8 @@ Public Class SharedFunc
                     oStrBuilder.Append(sCharS)
                 End If
             Next
-            If Double.TryParse(oStrBuilder.ToString, cFrontRear) Then
-                Return cFrontRear
+            If Double.TryParse(oStrBuilder.ToString, dNumber) Then
+                Return dNumber
             Else
                 Return 0
             End If
@@ -26,50 +26,49 @@ Public Class SharedFunc
         Dim oItemTBL As DataTable = oRW.Table.Clone
         oItemTBL.AcceptChanges()
         Dim oTargetRW As DataRow = oItemTBL.NewRow
-        For Each drC As DataColumn In oItemTBL.Columns
-            oTargetRW(drC.ColumnName) = oRW(drC.ColumnName)
+        For Each oDC As DataColumn In oItemTBL.Columns
+            oTargetRW(oDC.ColumnName) = oRW(oDC.ColumnName)
         Next
         oItemTBL.Rows.Add(oTargetRW)
         Return oItemTBL
     End Function
     Public Shared Function Get_AgeByDOB(ByVal dDOB As Date) As String
-        Dim iAge As String = ((DateDiff(DateInterval.Month, dDOB, DateTime.Now) - If(DateTime.Now.Day < dDOB.Day, 1, 0)) \ 12).ToString
-        Return iAge
+        Return ((DateDiff(DateInterval.Month, dDOB, DateTime.Now) - If(DateTime.Now.Day < dDOB.Day, 1, 0)) \ 12).ToString
     End Function
     Public Shared Function Get_MonthName(ByVal sMonth As String) As String
-        Dim sRalavent As String = ""
+        Dim sMonthName As String = ""
         If sMonth = "" Or Not IsNumeric(sMonth) Then
-            Return sRalavent
+            Return sMonthName
         End If
         Dim iMonth As Integer = CInt(sMonth)
         Select Case iMonth
             Case 1
-                sRalavent = "Jan"
+                sMonthName = "Jan"
             Case 2
-                sRalavent = "Feb"
+                sMonthName = "Feb"
             Case 3
-                sRalavent = "Mar"
+                sMonthName = "Mar"
             Case 4
-                sRalavent = "Apr"
+                sMonthName = "Apr"
             Case 5
-                sRalavent = "May"
+                sMonthName = "May"
             Case 6
-                sRalavent = "Jun"
+                sMonthName = "Jun"
             Case 7
-                sRalavent = "Jul"
+                sMonthName = "Jul"
             Case 8
-                sRalavent = "Aug"
+                sMonthName = "Aug"
             Case 9
-                sRalavent = "Sep"
+                sMonthName = "Sep"
             Case 10
-                sRalavent = "Oct"
+                sMonthName = "Oct"
             Case 11
-                sRalavent = "Nov"
+                sMonthName = "Nov"
             Case 12
-                sRalavent = "Dec"
+                sMonthName = "Dec"
         End Select
 
-        Return sRalavent
+        Return sMonthName
     End Function
     Public Shared Function CountEffectiveRow(ByVal oDT As DataTable) As Integer
         Dim oLock As New Object
@@ -134,11 +133,11 @@ Public Class SharedFunc
         End If
     End Sub
     Friend Shared Sub ProcessExited(ByVal sender As Object, ByVal e As EventArgs)
-        Dim IOProcess As Process = CType(sender, Process)
-        IOProcess.Close()
+        Dim oProcess As Process = CType(sender, Process)
+        oProcess.Close()
         Try
-            IO.File.SetAttributes(IOProcess.StartInfo.FileName, IO.FileAttributes.Normal)
-            System.IO.File.Delete(IOProcess.StartInfo.FileName)
+            IO.File.SetAttributes(oProcess.StartInfo.FileName, IO.FileAttributes.Normal)
+            System.IO.File.Delete(oProcess.StartInfo.FileName)
         Catch ex As System.IO.FileNotFoundException
 
         Catch ex As System.IO.IOException
@@ -148,8 +147,8 @@ Public Class SharedFunc
         End Try
     End Sub
     Friend Shared Sub FileProcessClose(ByVal sender As Object, ByVal e As EventArgs)
-        Dim IOProcess As Process = CType(sender, Process)
-        IOProcess.Close()
+        Dim oProcess As Process = CType(sender, Process)
+        oProcess.Close()
     End Sub
     Friend Shared Sub File_ClearTempFile()
         Dim sTempFolder As String = AutoUpdateVar.sApplicationPath & "\" & AutoUpdateVar.sTempFolderName & "\"

@@ -15,9 +15,9 @@ Public Class frmAutoUpdate
     Private sClientUpdateFilePaths As String
 
     Private sServerClientVersion As String
-    Private sClientLastestVersion As String
-    Private sClientLastestVersionDateString As String
-    Private sClientLastestVersionDate As Date
+    Private sClientLatestVersion As String
+    Private sClientLatestVersionDateString As String
+    Private sClientLatestVersionDate As Date
     Private sClientCurrentVersion As String
     Private sClientCurrentVersionDate As Date
     Private bIsSuccessful As Boolean
@@ -32,10 +32,7 @@ Public Class frmAutoUpdate
     Private Sub frmAutoUpdate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Visible = False
         Try
-            Dim tempPoint As Point
-            tempPoint.X = 0
-            tempPoint.Y = 0
-            Me.Location = tempPoint
+            Me.Location = New Point(0, 0)
         Catch ex As Exception
         End Try
 
@@ -69,8 +66,8 @@ Public Class frmAutoUpdate
         End Try
         If (sServerClientVersion <> sClientCurrentVersion) Then
             Me.Visible = True
-            sClientLastestVersion = sServerClientVersion
-            If (Not Update_Process(sClientLastestVersion)) Then
+            sClientLatestVersion = sServerClientVersion
+            If (Not Update_Process(sClientLatestVersion)) Then
                 PostErrorMessage("Update failed, please contact system administrator.")
                 Exit Sub
             End If
@@ -223,7 +220,7 @@ Public Class frmAutoUpdate
 
             ProgressBarX1.Value = 70
             PostMessage("Updating version code  ... ")
-            oDS_ClientSys.Version.Rows(0)(oDS_ClientSys.Version.ClientVersionColumn) = sClientLastestVersion
+            oDS_ClientSys.Version.Rows(0)(oDS_ClientSys.Version.ClientVersionColumn) = sClientLatestVersion
             oDS_ClientSys.WriteXml(String.Format("{0}\{1}", sApplicationPath, "ClientSys.xml"))
             ProgressBarX1.Value = 80
 
@@ -251,7 +248,7 @@ Public Class frmAutoUpdate
 
     Private Function GetClientFileStructure() As ClientFileStructure
         Dim oReturn As New ClientFileStructure
-        Dim oList As List(Of String) = GetFileStrutureByDirectory(sApplicationPath)
+        Dim oList As List(Of String) = GetFileStructureByDirectory(sApplicationPath)
         Dim oClientFileStructureFilesInfoDataTable As ClientFileStructure.FilesInfoDataTable = oReturn.FilesInfo
         Dim oDR As DataRow
 
@@ -272,7 +269,7 @@ Public Class frmAutoUpdate
     Private Function CompareClientFilesWithSeed(ByVal oSeedFile As ClientFileStructure, ByVal oClientFile As ClientFileStructure) As UpdateFileStructure
         Dim oReturn As New UpdateFileStructure
         Dim oDR As DataRow
-        Dim sFullPathFileName As String
+        Dim sRelativePath As String
         Dim oDR_Client As DataRow
         Dim oDR_Seed As DataRow
         Dim bIsDifferent As Boolean
@@ -281,9 +278,9 @@ Public Class frmAutoUpdate
 
         oClientFileStructureFilesInfoDataTable = oSeedFile.FilesInfo
         For Each oDR_Seed In oSeedFile.FilesInfo
-            sFullPathFileName = oDR_Seed.Item(oClientFileStructureFilesInfoDataTable.RelativePathColumn)
-            oDR_Client = oClientFile.FilesInfo.Rows.Find(sFullPathFileName)
-            Console.WriteLine(sFullPathFileName)
+            sRelativePath = oDR_Seed.Item(oClientFileStructureFilesInfoDataTable.RelativePathColumn)
+            oDR_Client = oClientFile.FilesInfo.Rows.Find(sRelativePath)
+            Console.WriteLine(sRelativePath)
             If (oDR_Client Is Nothing) Then '* The Client file is not found, so need to add the file to client
                 oDR = oReturn.FilesInfo.NewRow
                 oDR(oReturn.FilesInfo.RelativePathColumn) = oDR_Seed.Item(oClientFileStructureFilesInfoDataTable.RelativePathColumn.ColumnName)
@@ -320,9 +317,9 @@ Public Class frmAutoUpdate
 
         oClientFileStructureFilesInfoDataTable = oClientFile.FilesInfo
         For Each oDR_Client In oClientFile.FilesInfo
-            sFullPathFileName = oDR_Client.Item(oClientFileStructureFilesInfoDataTable.RelativePathColumn)
-            Console.WriteLine(sFullPathFileName)
-            oDR_Seed = oSeedFile.FilesInfo.Rows.Find(sFullPathFileName)
+            sRelativePath = oDR_Client.Item(oClientFileStructureFilesInfoDataTable.RelativePathColumn)
+            Console.WriteLine(sRelativePath)
+            oDR_Seed = oSeedFile.FilesInfo.Rows.Find(sRelativePath)
             If (oDR_Seed Is Nothing) Then '* The Client file cannot find from Seed file, so need to delete
                 oDR = oReturn.FilesInfo.NewRow
                 oDR(oReturn.FilesInfo.RelativePathColumn) = oDR_Client.Item(oClientFileStructureFilesInfoDataTable.RelativePathColumn.ColumnName)
@@ -340,35 +337,31 @@ Public Class frmAutoUpdate
         Return oReturn
     End Function
 
-    Private Function GetFileStrutureByDirectory(ByVal sInitialPath As String) As List(Of String)
+    Private Function GetFileStructureByDirectory(ByVal sInitialPath As String) As List(Of String)
         'Generate a list of all the files, given a base directory  
         Dim oThisLock As New Object
         SyncLock (oThisLock)
             Dim oReturn As New List(Of String)
             Dim stack As New Stack(Of String)
-            Dim oList As List(Of String) = GetAutoUpdateExcludedFolder(sInitialPath)
-            Dim oList2 As List(Of String) = GetAutoUpdateExcludedFiles(sInitialPath)
+            Dim oExcludedFolders As List(Of String) = GetAutoUpdateExcludedFolder(sInitialPath)
+            Dim oExcludedFiles As List(Of String) = GetAutoUpdateExcludedFiles(sInitialPath)
             stack.Push(sInitialPath)
             While (stack.Count > 0)
                 Dim scanPath As String = stack.Pop()
-                Try
-                    Dim subDirectories As String() = Directory.GetFiles(scanPath, "*.*")
-                    For fileIndex As Integer = 0 To subDirectories.Length - 1
-                        If Not oList2.Contains(subDirectories(fileIndex).ToUpper) Then
-                            If (subDirectories(fileIndex).ToLower.IndexOf("thumbs.db") < 0) Then
-                                oReturn.Add(subDirectories(fileIndex))
-                            End If
+                Dim files As String() = Directory.GetFiles(scanPath, "*.*")
+                For fileIndex As Integer = 0 To files.Length - 1
+                    If Not oExcludedFiles.Contains(files(fileIndex).ToUpper) Then
+                        If (files(fileIndex).ToLower.IndexOf("thumbs.db") < 0) Then
+                            oReturn.Add(files(fileIndex))
                         End If
-                    Next
+                    End If
+                Next
 
-                    For Each directoryPath As String In Directory.GetDirectories(scanPath)
-                        If Not oList.Contains(directoryPath.ToUpper) Then
-                            stack.Push(directoryPath)
-                        End If
-                    Next
-                Catch ex As Exception
-                    Throw
-                End Try
+                For Each directoryPath As String In Directory.GetDirectories(scanPath)
+                    If Not oExcludedFolders.Contains(directoryPath.ToUpper) Then
+                        stack.Push(directoryPath)
+                    End If
+                Next
             End While
             Return oReturn
         End SyncLock

@@ -61,8 +61,8 @@ End Class
 Public Class HelperRuleTests
     <Fact>
     Public Sub NumericPartKeepsDigitsAndPoints()
-        Assert.Equal(12.5, SharedFunc.GetNumericPartyFromString("Dose 12.5 mg"))
-        Assert.Equal(0, SharedFunc.GetNumericPartyFromString("none"))
+        Assert.Equal(12.5, SharedFunc.GetNumericPartFromString("Dose 12.5 mg"))
+        Assert.Equal(0, SharedFunc.GetNumericPartFromString("none"))
     End Sub
 
     <Fact>
