@@ -87,7 +87,7 @@ Public Class AppFunc
     ' #################################################################################
     ' ############################# Database Function Section ##############################
     ' ##################################################################################
-    Friend Shared Function GetConnection_Seed_Data()
+    Friend Shared Function GetConnection_Seed_Data() As FbConnection
         Dim oConn As New FbConnection
         Try
             If AppVar.sConnStr_Seed_Data IsNot Nothing Then
@@ -179,8 +179,6 @@ Public Class AppFunc
                 sDB_Path = String.Format("{0}\Database", AppVar.sServerApplicationPath)
             End If
             oBuilder.Database = String.Format("{0}/{1}:{2}\DICOM.DB", .Rows(0)(.HostColumn), .Rows(0)(.PortColumn), sDB_Path)
-            oBuilder.UserID = AppVar.sSysDBConnUserID
-            oBuilder.Password = AppVar.sSysDBConnUserPW
             oBuilder.UserID = AppVar.sSysDBConnUserID
             oBuilder.Password = AppVar.sSysDBConnUserPW
             oBuilder.ServerType = FbServerType.Default

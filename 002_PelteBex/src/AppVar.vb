@@ -5,14 +5,14 @@ Public Class AppVar
     ' #################################################################################
     ' ############################# Application Variable ##############################
     ' #################################################################################
-    ' ############################# Path Varibale Section #############################
+    ' ############################# Path Variable Section #############################
     Public Shared sApplicationPath As String                    ' Application StartUpPath (driver:\Application\)
     ''' <summary>
     ''' This is the root under which Config\NetworkSettings.xml, Log and the default Database folder
     ''' are resolved.
     ''' </summary>
     Public Shared sServerApplicationPath As String  ' Application
-    Public Shared sServerCurrentVersioin As String   ' Server Current Application Version
+    Public Shared sServerCurrentVersion As String   ' Server Current Application Version
     ''' <summary>
     ''' Names the version folder inside sPatchDirectory that the seed database path uses.
     ''' </summary>
@@ -22,7 +22,7 @@ Public Class AppVar
     Public Shared sPatchDirectoryBackup As String
     Public Shared sPatchLocalPath As String
 
-    ' ############################# Datbase Variable Section #############################
+    ' ############################# Database Variable Section #############################
     Public Shared sConnStr_Target_Data As String ' Database For Clinic
     ''' <summary>
     ''' This stays Nothing until InitAppVariable runs, and GetConnection_Target_File returns Nothing

@@ -20,14 +20,11 @@ Public Class frmAutoUpdateServer
         'Add any initialization after the InitializeComponent() call.
     End Sub
 
-    Private Sub frmAutoUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAutoUpdateServer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim tmpLocation As System.Drawing.Point
         Me.Visible = True       'Show the form
         Try
-            tmpLocation.X = 0
-            tmpLocation.Y = 0
-            Me.Location = tmpLocation     'Set the position of the form   
+            Me.Location = New System.Drawing.Point(0, 0)     'Set the position of the form   
         Catch ex As Exception
         End Try
         ProgressBar_Update(0)
@@ -203,18 +200,18 @@ Public Class frmAutoUpdateServer
                 Exit Sub
             End Try
             'Update Server Files
-            Dim sBytes() As Byte
+            Dim byFile() As Byte
             Dim olsAdded As New List(Of String)
             Try
                 PostMessage("Copying update files ......")
                 With oUpdateAction.FilesInfo
                     For Each oTmpRow As DataRow In oUpdateAction.FilesInfo.Select(String.Format("{0}='MODIFY'", .ActionColumn.ColumnName))
                         If AppVar.sDebug_ShowAll = "1" Then PostMessageDetail("Update " & oTmpRow.Item(.FullPath_ServerColumn))
-                        sBytes = GetUpdateFile(CType(oTmpRow.Item(.FullPath_SeedColumn), String))
-                        Using ofsRead As New FileStream(CType(oTmpRow.Item(.FullPath_ServerColumn), String), IO.FileMode.Create)
-                            ofsRead.Write(sBytes, 0, sBytes.Length)
-                            ofsRead.Flush()
-                            ofsRead.Close()
+                        byFile = GetUpdateFile(CType(oTmpRow.Item(.FullPath_SeedColumn), String))
+                        Using ofsWrite As New FileStream(CType(oTmpRow.Item(.FullPath_ServerColumn), String), IO.FileMode.Create)
+                            ofsWrite.Write(byFile, 0, byFile.Length)
+                            ofsWrite.Flush()
+                            ofsWrite.Close()
                         End Using
                     Next
 
@@ -228,12 +225,12 @@ Public Class frmAutoUpdateServer
                         Catch ex As Exception    'directory exist
 
                         End Try
-                        sBytes = GetUpdateFile(CType(oTmpRow.Item(.FullPath_SeedColumn), String))
-                        Using ofsRead As New FileStream(CType(oTmpRow.Item(.FullPath_ServerColumn), String), IO.FileMode.CreateNew)
+                        byFile = GetUpdateFile(CType(oTmpRow.Item(.FullPath_SeedColumn), String))
+                        Using ofsWrite As New FileStream(CType(oTmpRow.Item(.FullPath_ServerColumn), String), IO.FileMode.CreateNew)
                             olsAdded.Add(CStr(oTmpRow.Item(.FullPath_ServerColumn)))
-                            ofsRead.Write(sBytes, 0, sBytes.Length)
-                            ofsRead.Flush()
-                            ofsRead.Close()
+                            ofsWrite.Write(byFile, 0, byFile.Length)
+                            ofsWrite.Flush()
+                            ofsWrite.Close()
                         End Using
                     Next
                     Try
@@ -345,7 +342,7 @@ Public Class frmAutoUpdateServer
         AppVar.iPatchConfigChange = oPatchFileCurrent(0).Item(oPatchFileCurrent.IsConfigChangeColumn)
         oPatchFileCurrent = Nothing
         'Compare version, see if there's any update needed
-        If AppVar.sServerCurrentVersioin = AppVar.sPatchCurrentVersion Then
+        If AppVar.sServerCurrentVersion = AppVar.sPatchCurrentVersion Then
             PostMessage("System is already up-to-date")
             funcAutoUpdateViaInternet_old = False
             Exit Function
@@ -405,7 +402,7 @@ Public Class frmAutoUpdateServer
         AppVar.iPatchConfigChange = oPatchFileCurrent(0).Item(oPatchFileCurrent.IsConfigChangeColumn)
         oPatchFileCurrent = Nothing
         'Compare version, see if there's any update needed
-        If AppVar.sServerCurrentVersioin = AppVar.sPatchCurrentVersion Then
+        If AppVar.sServerCurrentVersion = AppVar.sPatchCurrentVersion Then
             PostMessage("System is already up-to-date")
             Return False
         Else
@@ -456,7 +453,7 @@ Public Class frmAutoUpdateServer
         AppVar.iPatchConfigChange = oPatchFileCurrent(0).Item(oPatchFileCurrent.IsConfigChangeColumn)
         oPatchFileCurrent = Nothing
         'Compare version, see if there's any update needed
-        If AppVar.sServerCurrentVersioin = AppVar.sPatchCurrentVersion Then
+        If AppVar.sServerCurrentVersion = AppVar.sPatchCurrentVersion Then
             PostMessage("System is already up-to-date")
             funcAutoUpdateViaPatchFile_old = False
             Exit Function
@@ -493,8 +490,8 @@ Public Class frmAutoUpdateServer
         'Get App Variable
         InitAppVariable(AppVar.sServerApplicationPath)
         AppVar.sClinicCode = funcGetCompanyCode()
-        AppVar.sServerCurrentVersioin = oSys.Version(0).Item(oSys.Version.Server_VersionColumn)
-        PostMessage("Server Version : <b>" & AppVar.sServerCurrentVersioin & "</b>")
+        AppVar.sServerCurrentVersion = oSys.Version(0).Item(oSys.Version.Server_VersionColumn)
+        PostMessage("Server Version : <b>" & AppVar.sServerCurrentVersion & "</b>")
     End Sub
 
     Private Function DownloadPatchFile(ByVal sRemoteFilePath As String, ByVal sLocalFilePath As String) As Boolean
@@ -508,7 +505,7 @@ Public Class frmAutoUpdateServer
         ftpRequest.Timeout = -1
         Dim ftpResponse As Net.FtpWebResponse
         Dim ftpStream As IO.Stream
-        Dim ofsRead As IO.FileStream
+        Dim ofsWrite As IO.FileStream
         'Prepare download variable
         Dim iProgressCounter As Integer = 0
         DownloadPatchFile = True
@@ -517,14 +514,14 @@ Public Class frmAutoUpdateServer
             Using ftpResponse
                 ftpStream = ftpResponse.GetResponseStream
                 Using ftpStream
-                    ofsRead = New FileStream(sLocalFilePath, IO.FileMode.Create)
-                    Using ofsRead
+                    ofsWrite = New FileStream(sLocalFilePath, IO.FileMode.Create)
+                    Using ofsWrite
                         'Read and write
                         Dim ibBuffer(2 * 1024 - 1) As Byte
                         Dim iReadByte As Integer = 0
                         Do
                             iReadByte = ftpStream.Read(ibBuffer, 0, ibBuffer.Length)
-                            ofsRead.Write(ibBuffer, 0, iReadByte)
+                            ofsWrite.Write(ibBuffer, 0, iReadByte)
                             iProgressCounter = iProgressCounter + 1
                             If iProgressCounter > 200 Then
                                 ProgressBar_Increase(1)
@@ -533,8 +530,8 @@ Public Class frmAutoUpdateServer
                             End If
                         Loop While Not iReadByte = 0
                         ftpStream.Close()
-                        ofsRead.Flush()
-                        ofsRead.Close()
+                        ofsWrite.Flush()
+                        ofsWrite.Close()
                     End Using
                     ftpStream.Close()
                 End Using
@@ -552,8 +549,6 @@ Public Class frmAutoUpdateServer
         Dim sr As ZipInputStream = Nothing
         Dim sw As FileStream = Nothing
         Dim ze As ZipEntry
-        ' Set the file count to 1
-        Dim filecount As Integer = 1
 
         Try
             sr = New ZipInputStream(New FileStream(zipFilename, FileMode.Open, FileAccess.Read))
@@ -586,11 +581,7 @@ Public Class frmAutoUpdateServer
                     End While
                     sw.Close()
                 End If
-                Try
-                    ze = sr.GetNextEntry()
-                Catch ex As Exception
-                    Throw
-                End Try
+                ze = sr.GetNextEntry()
             End While
         Finally
             If Not sr Is Nothing Then sr.Close()
@@ -607,16 +598,16 @@ Public Class frmAutoUpdateServer
     Private Function UpdateSQL() As Boolean
         UpdateSQL = False
         PostMessage("Updating database structure")
-        Dim sClinicDBUpdateScript As String
+        Dim sUpdateProfilePath As String
         Dim olsUpdateVersion As New List(Of String)
         Dim bStartUpdate As Boolean = False
         Dim oUpdateProfile As New UpdateProfile
         With oUpdateProfile
-            sClinicDBUpdateScript = AppVar.sPatchDirectory & "\" & AppVar.sPatchCurrentVersion & "\PatchInfo\UpdateProfile.xml"
-            .ReadXml(sClinicDBUpdateScript)
+            sUpdateProfilePath = AppVar.sPatchDirectory & "\" & AppVar.sPatchCurrentVersion & "\PatchInfo\UpdateProfile.xml"
+            .ReadXml(sUpdateProfilePath)
             With .DB_Update
                 For Each oTmpRow As DataRow In .Select("", .DeploySequenceColumn.ColumnName & " ASC")
-                    If AppVar.sServerCurrentVersioin = oTmpRow.Item(.VersionFromColumn.ColumnName) Then
+                    If AppVar.sServerCurrentVersion = oTmpRow.Item(.VersionFromColumn.ColumnName) Then
                         bStartUpdate = True
                     End If
                     If bStartUpdate Then
@@ -638,7 +629,7 @@ Public Class frmAutoUpdateServer
         Dim FBTransaction As FbTransaction
         Dim sFolder As String
         Dim sScript As String
-        Dim aUnformatedSQLS() As String
+        Dim aUnformattedSQLs() As String
         sFolder = AppVar.sPatchDirectory & "\" & AppVar.sPatchCurrentVersion & "\PatchInfo\SQL\Clinic"
         Try
             With oUpdateProfile.DB_Update
@@ -649,18 +640,18 @@ Public Class frmAutoUpdateServer
                     sr = New StreamReader(sFolder & "\" & sUpdateFile)
                     sScript = sr.ReadToEnd
                     'Breaking SQLs
-                    aUnformatedSQLS = BreakSQLsfromString(sScript)
+                    aUnformattedSQLs = BreakSQLsfromString(sScript)
                     sr.Close()
                     'Run these SQLs
                     'AND THEN UPDATE CURRENT VERSION
-                    For i As Integer = 0 To aUnformatedSQLS.Length - 1
+                    For i As Integer = 0 To aUnformattedSQLs.Length - 1
                         FBTransaction = gConnection.BeginTransaction
                         Try
-                            Dim FBCom As New FbCommand(aUnformatedSQLS(i), gConnection, FBTransaction)
+                            Dim FBCom As New FbCommand(aUnformattedSQLs(i), gConnection, FBTransaction)
                             FBCom.ExecuteNonQuery()
                             FBTransaction.Commit()
                         Catch ex As Exception
-                            If AppVar.sDebug_ShowAll = "1" Then PostErrorMessage(String.Format("SQL Error : {0}", Strings.Left(aUnformatedSQLS(i).ToString, 300)))
+                            If AppVar.sDebug_ShowAll = "1" Then PostErrorMessage(String.Format("SQL Error : {0}", Strings.Left(aUnformattedSQLs(i).ToString, 300)))
                             PostDebugMsg("{1E2A2C72-E32D-46c1-9A7C-EEF0EE6C2C33}", ex.Message, "", False)
                             FBTransaction.Rollback()
                             bUpdateFailed = True
@@ -681,18 +672,18 @@ Public Class frmAutoUpdateServer
     End Function
 
     Private Function BreakSQLsfromString(ByVal sSQL As String) As String()
-        Dim aSQLSubString As String
-        Dim olRestSQL As String
+        Dim sSQLSubString As String
+        Dim sRestSQL As String
         Dim aryList As New ArrayList
-        olRestSQL = String.Copy(sSQL)
-        While olRestSQL.IndexOf("COMMIT;") >= 0
-            aSQLSubString = olRestSQL.Substring(0, olRestSQL.IndexOf("COMMIT;"))
-            olRestSQL = olRestSQL.Substring(olRestSQL.IndexOf("COMMIT;") + "COMMIT;".Length)
+        sRestSQL = sSQL
+        While sRestSQL.IndexOf("COMMIT;") >= 0
+            sSQLSubString = sRestSQL.Substring(0, sRestSQL.IndexOf("COMMIT;"))
+            sRestSQL = sRestSQL.Substring(sRestSQL.IndexOf("COMMIT;") + "COMMIT;".Length)
             'String Replace here
-            aSQLSubString = aSQLSubString.Replace("<CLINICCODE>", AppVar.sClinicCode.Trim)
-            If aSQLSubString.Trim <> "" Then aryList.Add(aSQLSubString)
+            sSQLSubString = sSQLSubString.Replace("<CLINICCODE>", AppVar.sClinicCode.Trim)
+            If sSQLSubString.Trim <> "" Then aryList.Add(sSQLSubString)
         End While
-        If olRestSQL.Trim <> "" Then aryList.Add(olRestSQL.Replace("<CLINICCODE>", AppVar.sClinicCode.Trim))
+        If sRestSQL.Trim <> "" Then aryList.Add(sRestSQL.Replace("<CLINICCODE>", AppVar.sClinicCode.Trim))
         Return aryList.ToArray(GetType(String))
     End Function
 
@@ -711,7 +702,7 @@ Public Class frmAutoUpdateServer
     Private Function GetServerFileStructure() As ServerFileStructure
         Dim oFiles As New ServerFileStructure
         Dim olsStr As List(Of String)
-        olsStr = GetFileStrutureByDirectory(AppVar.sServerApplicationPath)
+        olsStr = GetFileStructureByDirectory(AppVar.sServerApplicationPath)
         For Each sT As String In olsStr
             Console.WriteLine(sT)
         Next
@@ -735,7 +726,7 @@ Public Class frmAutoUpdateServer
         Dim oFiles As New ServerFileStructure
         Dim olsStr As List(Of String)
         Dim sInitialPath As String = AppVar.sPatchDirectory & "\" & AppVar.sPatchCurrentVersion & "\Server"
-        olsStr = GetFileStrutureByDirectory(sInitialPath)
+        olsStr = GetFileStructureByDirectory(sInitialPath)
 
         With oFiles.FilesInfo
             For Each sPath As String In olsStr
@@ -776,7 +767,7 @@ Public Class frmAutoUpdateServer
     End Function
 
 
-    Private Function GetFileStrutureByDirectory(ByVal sInitialPath As String) As List(Of String)
+    Private Function GetFileStructureByDirectory(ByVal sInitialPath As String) As List(Of String)
         Dim padLock As New Object
         'prevent multi threading acccess of the function... not required
         SyncLock padLock
@@ -796,25 +787,21 @@ Public Class frmAutoUpdateServer
             Do While oStack.Count > 0 ' While we have directories to search
 
                 sTemp = oStack.Pop() ' Pop the stack into our temp variable
-                Try
-                    'search for files to add
-                    For Each sFileName As String In Directory.GetFiles(sTemp, "*.*") ' Go through every file and add it or push a folder onto the stack
-                        If Not olsFilesExcluded.Contains(sFileName.ToUpper) Then
-                            If sFileName.ToLower.IndexOf("thumbs.db") < 0 Then
-                                olsFilesPath.Add(sFileName)
-                            End If
+                'search for files to add
+                For Each sFileName As String In Directory.GetFiles(sTemp, "*.*") ' Go through every file and add it or push a folder onto the stack
+                    If Not olsFilesExcluded.Contains(sFileName.ToUpper) Then
+                        If sFileName.ToLower.IndexOf("thumbs.db") < 0 Then
+                            olsFilesPath.Add(sFileName)
                         End If
+                    End If
 
-                    Next
+                Next
 
-                    For Each sFolder As String In Directory.GetDirectories(sTemp) ' Go through every sub-directory in this directory
-                        If Not olsFoldersExcluded.Contains(sFolder.ToUpper) Then        'core
-                            oStack.Push(sFolder)
-                        End If
-                    Next
-                Catch ex As Exception
-                    Throw
-                End Try
+                For Each sFolder As String In Directory.GetDirectories(sTemp) ' Go through every sub-directory in this directory
+                    If Not olsFoldersExcluded.Contains(sFolder.ToUpper) Then        'core
+                        oStack.Push(sFolder)
+                    End If
+                Next
             Loop
 
             Return olsFilesPath
@@ -852,8 +839,7 @@ Public Class frmAutoUpdateServer
 
     Private Function UpdateSystemTableDifference(ByVal oSystemTableList As List(Of String)) As Boolean
         Dim sSQL As String = ""
-        Dim bUpdateFailed As Boolean = False
-        Dim oSeedConnection As FbConnection = GetConnection_Seed_Data
+        Dim oSeedConnection As FbConnection = GetConnection_Seed_Data()
         Dim gConnection As FbConnection = GetConnection_Target_Data()
         Dim FBTransaction As FbTransaction
         FBTransaction = gConnection.BeginTransaction
@@ -894,8 +880,8 @@ Public Class frmAutoUpdateServer
                     End If
                 Next
 
-                Dim oCmd As New FbCommandBuilder(oLocalDA)
-                oCmd.GetInsertCommand()
+                Dim oCmdBuilder As New FbCommandBuilder(oLocalDA)
+                oCmdBuilder.GetInsertCommand()
                 oLocalDA.Update(oLocalDT)
             Next
             FBTransaction.Commit()
@@ -937,7 +923,6 @@ Public Class frmAutoUpdateServer
     Private Function GetConfigFileList(ByVal sPath As String) As List(Of String)
         Dim aryStr() As String
         Dim olsConfig As New List(Of String)
-        Dim olsTempAL As New ArrayList
         aryStr = Directory.GetFiles(sPath)
         '========================================================
         'Convert to relative path
@@ -953,17 +938,17 @@ Public Class frmAutoUpdateServer
     Private Function CompareServerFilesWithSeed(ByVal oSeedFile As ServerFileStructure, ByVal oServerFile As ServerFileStructure) As UpdateFileStructure
         Dim oUpdateServerFile As New UpdateFileStructure
         Dim drNew As DataRow
-        Dim sSourceFile As String
+        Dim sRelativePath As String
         Dim bDiff As Boolean
 
         'Compare from seed file
         With oSeedFile.FilesInfo
             For Each drTmp As DataRow In oSeedFile.FilesInfo
                 'get the variable from the seed file ( source )
-                sSourceFile = CType(drTmp(.RelativePathColumn), String)
-                Dim drSource As DataRow = oServerFile.FilesInfo.Rows.Find(sSourceFile)
-                Console.WriteLine(sSourceFile)
-                If drSource Is Nothing Then
+                sRelativePath = CType(drTmp(.RelativePathColumn), String)
+                Dim drServer As DataRow = oServerFile.FilesInfo.Rows.Find(sRelativePath)
+                Console.WriteLine(sRelativePath)
+                If drServer Is Nothing Then
                     'file no found, the file need to be added
                     drNew = oUpdateServerFile.FilesInfo.NewRow
                     drNew.Item(oUpdateServerFile.FilesInfo.RelativePathColumn) = drTmp(.RelativePathColumn.ColumnName)
@@ -978,10 +963,10 @@ Public Class frmAutoUpdateServer
                 Else
                     'file found in current server
                     'check version
-                    If drTmp(.VersionColumn.ColumnName).ToString <> drSource(.VersionColumn.ColumnName).ToString Then
+                    If drTmp(.VersionColumn.ColumnName).ToString <> drServer(.VersionColumn.ColumnName).ToString Then
                         bDiff = True
                         'check size
-                    ElseIf drTmp(.SizeColumn.ColumnName) <> drSource(.SizeColumn.ColumnName) Then
+                    ElseIf drTmp(.SizeColumn.ColumnName) <> drServer(.SizeColumn.ColumnName) Then
                         bDiff = True
                     Else
                         bDiff = False
@@ -991,11 +976,11 @@ Public Class frmAutoUpdateServer
                         drNew = oUpdateServerFile.FilesInfo.NewRow
                         drNew.Item(oUpdateServerFile.FilesInfo.RelativePathColumn) = drTmp(.RelativePathColumn.ColumnName)
                         drNew.Item(oUpdateServerFile.FilesInfo.FullPath_SeedColumn) = drTmp(.FullPathColumn.ColumnName).ToString.Trim
-                        drNew.Item(oUpdateServerFile.FilesInfo.FullPath_ServerColumn) = drSource(.FullPathColumn.ColumnName).ToString.Trim
+                        drNew.Item(oUpdateServerFile.FilesInfo.FullPath_ServerColumn) = drServer(.FullPathColumn.ColumnName).ToString.Trim
                         drNew.Item(oUpdateServerFile.FilesInfo.Size_SeedColumn) = drTmp(.SizeColumn.ColumnName)
-                        drNew.Item(oUpdateServerFile.FilesInfo.Size_ServerColumn) = drSource(.SizeColumn.ColumnName)
+                        drNew.Item(oUpdateServerFile.FilesInfo.Size_ServerColumn) = drServer(.SizeColumn.ColumnName)
                         drNew.Item(oUpdateServerFile.FilesInfo.Version_SeedColumn) = drTmp(.VersionColumn.ColumnName)
-                        drNew.Item(oUpdateServerFile.FilesInfo.Version_ServerColumn) = drSource(.VersionColumn.ColumnName)
+                        drNew.Item(oUpdateServerFile.FilesInfo.Version_ServerColumn) = drServer(.VersionColumn.ColumnName)
                         drNew.Item(oUpdateServerFile.FilesInfo.ActionColumn) = "MODIFY"
                         oUpdateServerFile.FilesInfo.Rows.Add(drNew)
                     End If
@@ -1006,9 +991,9 @@ Public Class frmAutoUpdateServer
         'check what make the new version lack
         With oServerFile.FilesInfo
             For Each drTmp As DataRow In oServerFile.FilesInfo
-                sSourceFile = CType(drTmp.Item(.RelativePathColumn), String)
-                Console.WriteLine(sSourceFile)
-                Dim drSeed As DataRow = oSeedFile.FilesInfo.Rows.Find(sSourceFile)
+                sRelativePath = CType(drTmp.Item(.RelativePathColumn), String)
+                Console.WriteLine(sRelativePath)
+                Dim drSeed As DataRow = oSeedFile.FilesInfo.Rows.Find(sRelativePath)
                 If drSeed Is Nothing Then
                     'file not found in seed file, need to be deleted
                     drNew = oUpdateServerFile.FilesInfo.NewRow
